@@ -1,4 +1,4 @@
-Imports easyjxcfun.lstool
+Imports LS_CS.LSFun
 Public Class dm_cp
     ''' <summary>
     ''' Doubles single quotes so the text can sit inside a '...' SQL literal. Appending "" turns

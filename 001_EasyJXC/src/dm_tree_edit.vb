@@ -101,7 +101,7 @@ Public Class dm_tree_edit
             mysql = String.Concat(myresult)
         End If
         lstool.SQL_Update(mysql, "0")
-        lstool.SQL_Update("update easysoft set ext1='" & Now() & "'", "0")
+        lstool.SQL_Update("update valdalor set ext1='" & Now() & "'", "0")
         ' tvc must run before upv, because upv reloads both trees from the XML file that tvc
         ' rewrites from the table.
         Call tvc() : Call upv() : Call mkempty()
@@ -112,7 +112,7 @@ Public Class dm_tree_edit
             Dim mysql As String
             mysql = "delete from dm_tree where id=" & myid
             lstool.SQL_Update(mysql, "0")
-            lstool.SQL_Update("update easysoft set ext='" & Now() & "'", "0")
+            lstool.SQL_Update("update valdalor set ext1='" & Now() & "'", "0")
             tvc() : upv() : mkempty()
 
         End If

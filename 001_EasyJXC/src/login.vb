@@ -33,7 +33,7 @@ Public Class login
             Exit Sub
         End If
 
-        easyjxcfun._valdalorrun = lstool.Xml2Array("valdalorrun.xml", True, "&%!@?,:*")
+        easyjxcfun._easysoftrun = lstool.Xml2Array("valdalorrun.xml", True, "&%!@?,:*")
         easyjxcfun._cfg = lstool.Xml2Array("valdalorcfgs.xml", True, "&%!@?,:*")
 
         IO.File.Delete("c:\temp\easy.html")
@@ -42,7 +42,7 @@ Public Class login
         stm.Close()
         My.Computer.FileSystem.WriteAllText("c:\temp\easy.html", "<html><head></head><body topmargin=0 leftmargin=0><img border=0 src=file:///C:/temp/easy.gif width=600 height=50></body></html>", True)
 
-        If LCase(Trim(easyjxcfun._valdalorrun(0, 1))) = "www.seldalia.com" Then
+        If LCase(Trim(easyjxcfun._easysoftrun(0, 1))) = "www.seldalia.com" Then
             easyjxcfun._seldalia = True
             easyjxcfun._icon = My.Resources.www_seldalia_com
 
@@ -224,7 +224,7 @@ Public Class login
                 easyjxcfun._ext = lstool.SQL_Select_Some_Records("select * from cp_ext", "0")
 
                 Dim s1 As String
-                s1 = lstool.CHR_RegFormat(lstool.Encrypt(easyjxcfun._jqm, lstool.CHR_BH2X(Mid(easyjxcfun._valdalorrun(0, 5), 1, 8), 8, "0", "L")), 6)
+                s1 = lstool.CHR_RegFormat(lstool.Encrypt(easyjxcfun._jqm, lstool.CHR_BH2X(Mid(easyjxcfun._easysoftrun(0, 5), 1, 8), 8, "0", "L")), 6)
 
                 '****************************************************************
 
@@ -234,9 +234,9 @@ Public Class login
                     If My.Computer.Network.IsAvailable Then
                         Try
                             '检查是否可连接服务器
-                            If My.Computer.Network.Ping(easyjxcfun._valdalorrun(0, 1)) Then
+                            If My.Computer.Network.Ping(easyjxcfun._easysoftrun(0, 1)) Then
                                 Dim sreg As String
-                                sreg = lstool.GetHTMLPage("http://" & Trim(easyjxcfun._valdalorrun(0, 1)) & "/services/getreg.aspx?softid=" & easyjxcfun._valdalorrun(0, 5) & "&pc=" & easyjxcfun._jqm)
+                                sreg = lstool.GetHTMLPage("http://" & Trim(easyjxcfun._easysoftrun(0, 1)) & "/services/getreg.aspx?softid=" & easyjxcfun._easysoftrun(0, 5) & "&pc=" & easyjxcfun._jqm)
 
                                 If sreg = "0" Then
                                     easyjxcfun._reged = False

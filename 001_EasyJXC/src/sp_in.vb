@@ -26,6 +26,11 @@ Partial Public Class sp_in
     Private myds As DataSet
     Private mydsolddj As DataSet
 
+    ' The menus set the document kind before Show; Load and mkempty read it.
+    Public Sub thiszl(ByVal myzl As String)
+        zl = myzl
+    End Sub
+
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label

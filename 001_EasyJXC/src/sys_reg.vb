@@ -43,7 +43,7 @@ Public Class sys_reg
             Exit Sub
         End If
         Dim sqlstr As String
-        sqlstr = "update easysoft set reg='" + lstool.Encrypt(RegM, "&%!@?,:*") + "'"
+        sqlstr = "update valdalor set reg='" + lstool.Encrypt(RegM, "&%!@?,:*") + "'"
         lstool.SQL_Update(sqlstr, "0")
         setreg()
         MsgBox("注册成功，感谢您注册！退出系统重新进生效。")
@@ -51,7 +51,7 @@ Public Class sys_reg
     End Sub
     Public Sub setreg()
         Dim ADLS() As String
-        ADLS = lstool.SQL_Select_One_Record("select mc,dz,dh,lx,yyyy,mm,reg,yyyy0,defkf,defghs,defset from easysoft", "0")
+        ADLS = lstool.SQL_Select_One_Record("select mc,dz,dh,lx,yyyy,mm,reg,yyyy0,defkf,defghs,defset from valdalor", "0")
         Dim mc As String
         Dim dz As String
         Dim dh As String
