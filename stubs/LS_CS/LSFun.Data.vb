@@ -300,6 +300,8 @@ Partial Public Class LSFun
                             lim(lim.Count - 1) = " LIMIT " & m.Groups(1).Value : i += m.Length
                         ElseIf word = "msysobjects" Then
                             o.Append("sqlite_master")
+                        ElseIf word = "left" AndAlso Regex.IsMatch(sql.Substring(i), "^\s*\(") Then
+                            o.Append("[left]")                  ' LEFT is a keyword in SQLite (left join)
                         Else
                             o.Append(sql, j - word.Length, word.Length)
                             If word = "delete" AndAlso m.Success Then i += m.Length
