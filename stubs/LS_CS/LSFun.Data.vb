@@ -101,7 +101,8 @@ Partial Public Class LSFun
     End Sub
 
     ' Lists the first column of sql and carries the second (else the first) as SelectedValue;
-    ' addBlank puts an empty item first.
+    ' addBlank puts an empty item first. The values are carried as text: Mono's list controls find
+    ' a SelectedValue that is set by Equals, and the screens set it from the text of a record.
     Public Shared Sub ComboBox_Bind_Data(ByVal cb As ComboBox, ByVal sql As String, Optional ByVal addBlank As Boolean = False, Optional ByVal conn As String = "0")
         Bind(cb, sql, addBlank, conn)
     End Sub
@@ -111,14 +112,15 @@ Partial Public Class LSFun
     End Sub
 
     Private Shared Sub Bind(ByVal lc As ListControl, ByVal sql As String, ByVal addBlank As Boolean, ByVal conn As String)
-        Dim t As DataTable = Fill(sql, conn, Nothing).Tables(0)
-        If addBlank Then
-            Dim r As DataRow = t.NewRow
-            For Each col As DataColumn In t.Columns
-                If col.DataType Is GetType(String) Then r(col) = ""
-            Next
-            t.Rows.InsertAt(r, 0)
-        End If
+        Dim src As DataTable = Fill(sql, conn, Nothing).Tables(0)
+        Dim t As DataTable = src.Clone()
+        For Each col As DataColumn In t.Columns
+            col.DataType = GetType(String)
+        Next
+        If addBlank Then t.Rows.Add(Array.ConvertAll(New String(t.Columns.Count - 1) {}, Function(x) CObj("")))
+        For Each r As DataRow In src.Rows
+            t.ImportRow(r)
+        Next
         lc.DataSource = t
         lc.DisplayMember = t.Columns(0).ColumnName
         lc.ValueMember = t.Columns(Math.Min(1, t.Columns.Count - 1)).ColumnName
