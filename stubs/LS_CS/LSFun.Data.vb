@@ -117,7 +117,7 @@ Partial Public Class LSFun
         For Each col As DataColumn In t.Columns
             col.DataType = GetType(String)
         Next
-        If addBlank Then t.Rows.Add(Array.ConvertAll(New String(t.Columns.Count - 1) {}, Function(x) CObj("")))
+        If addBlank Then t.Rows.Add()
         For Each r As DataRow In src.Rows
             t.ImportRow(r)
         Next
