@@ -133,7 +133,8 @@ Public Class Worksheet
 
     ' The sheet's rows as pages: 10 pt text on rows 14.25 pt high, columns as wide as their
     ' set ColumnWidth or their longest text, shrunk together to the page width. A text runs on
-    ' over the empty cells to its right, as a merged label does.
+    ' over the empty cells to its right, as a merged label does (the last one in its row adds
+    ' nothing to its column's width), and is cut at the next one.
     Private Function Document() As PrintDocument
         Dim rows As List(Of String()) = Data.Select(Function(r) r.Select(Function(v) CStr(If(v, ""))).ToArray()).ToList()
         Dim ncol As Integer = rows.Select(Function(r) r.Length).DefaultIfEmpty(0).Max()
@@ -151,8 +152,8 @@ Public Class Worksheet
                         w(c) = CSng(Widths(c)) * digit
                     Else
                         For Each r As String() In rows
-                            If c <= r.Length AndAlso r(c - 1) <> "" AndAlso (c = r.Length OrElse r(c) <> "") Then
-                                w(c) = Math.Max(w(c), g.MeasureString(r(c - 1), fnt).Width)
+                            If c <= r.Length AndAlso r(c - 1) <> "" AndAlso (c = ncol OrElse (c < r.Length AndAlso r(c) <> "")) Then
+                                w(c) = Math.Max(w(c), g.MeasureString(r(c - 1), fnt).Width + digit)
                             End If
                         Next
                         w(c) = Math.Max(w(c), 4 * digit)
@@ -174,8 +175,12 @@ Public Class Worksheet
                         Do While c2 <= r.Length AndAlso r(c2 - 1) = ""
                             c2 += 1
                         Loop
-                        If c2 > r.Length Then c2 = ncol + 1
-                        g.DrawString(r(c - 1), fnt, Brushes.Black, New RectangleF(x(c), y, x(c2) - x(c), rowH))
+                        Dim right As Single = If(c2 > r.Length, e.MarginBounds.Right, x(c2))
+                        Dim t As String = r(c - 1)
+                        Do While t.Length > 1 AndAlso g.MeasureString(t, fnt).Width > right - x(c)
+                            t = t.Substring(0, t.Length - 1)
+                        Loop
+                        g.DrawString(t, fnt, Brushes.Black, x(c), y)    ' (libgdiplus prints no text drawn into a rectangle)
                     Next
                     y += rowH
                     nextRow += 1
