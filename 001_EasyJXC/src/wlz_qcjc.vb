@@ -47,6 +47,8 @@ Public Class wlz_qcjc
             newrow("dwmc") = "===  合 计  ==="
             newrow("yg") = myds.Tables(0).Compute("sum(yg)", True)
             myds.Tables(0).Rows.Add(newrow)
+            Button7.Enabled = True
+            Button9.Enabled = True
         End If
         mkempty()
 
@@ -207,7 +209,7 @@ Public Class wlz_qcjc
         lstool.PC_KillProcess("EXCEL")
     End Sub
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        lstool.DataSet_Pnt(myds, "0", _dw(1), "导出_" & Text & "表.xls", Nothing, 14.25D, 10, _PrintPreview, True)
+        lstool.DataSet_Pnt(myds, "0", _dw(1), Text & "表", Nothing, 14.25D, 10, _PrintPreview, True)
         lstool.PC_KillProcess("EXCEL")
     End Sub
 End Class
