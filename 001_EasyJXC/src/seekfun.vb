@@ -1,0 +1,83 @@
+''' <summary>
+''' Shared by the query screens (seek_dj1, seek_xs, seek_dj2, seek_dj3, seek_yg, seek_cwzk, show_dj):
+''' parameterised reads, the store and month filters, the total row, print and export of a grid.
+''' </summary>
+Module seekfun
+    ' Runs sql with its ? placeholders taken in order from p, and returns the table.
+    Friend Function seekdt(ByVal sql As String, ByVal ParamArray p() As Object) As DataTable
+        Return lstool.DataSet_Create(sql, "0", p).Tables(0)
+    End Function
+
+    ' The first value of a parameterised query, "" when there is none.
+    Friend Function seekone(ByVal sql As String, ByVal ParamArray p() As Object) As String
+        Dim t As DataTable = seekdt(sql, p)
+        If t.Rows.Count = 0 Then Return ""
+        Return t.Rows(0)(0) & ""
+    End Function
+
+    ' A value as a number, 0 for DBNull.
+    Friend Function nz(ByVal v As Object) As Double
+        Return IIf(IsDBNull(v), 0, v)
+    End Function
+
+    ' The store list as seek_wlz binds it: every store and a blank (all) entry for _syswd, else the user's own store.
+    Friend Sub bindwd(ByVal cb As ComboBox)
+        If _syswd Then
+            lstool.ComboBox_Bind_Data(cb, "select mc,dm from wd where zl=0 order by dm", True, "0")
+        Else
+            lstool.ComboBox_Bind_Data(cb, "select mc,dm from wd where zl=0 and dm=" & _userwd, False, "0")
+        End If
+        If cb.Items.Count > 0 Then cb.SelectedIndex = 0
+    End Sub
+
+    ' 全年 then the months 1 to 12; the current month is chosen. The index is the month (0 = the whole year).
+    Friend Sub bindmonth(ByVal cb As ComboBox)
+        cb.Items.Add("全年")
+        For i As Integer = 1 To 12
+            cb.Items.Add(i & "月")
+        Next
+        cb.SelectedIndex = Val(_mm)
+    End Sub
+
+    ' Appends a total row (label in column lbl, sums of the columns named in cols) when t has rows, then binds t to g.
+    Friend Function gridsum(ByVal g As DataGridView, ByVal t As DataTable, ByVal lbl As String, ByVal cols As String) As DataTable
+        If t.Rows.Count > 0 Then
+            Dim r As DataRow = t.NewRow
+            For Each c As String In cols.Split(","c)
+                Dim s As Double = 0
+                For Each x As DataRow In t.Rows
+                    s += nz(x(c))
+                Next
+                r(c) = s
+            Next
+            r(lbl) = "===  合 计  ==="
+            t.Rows.Add(r)
+        End If
+        g.DataSource = t
+        For Each c As String In cols.Split(","c)
+            If g.Columns.Contains(c) Then g.Columns(c).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Next
+        Return t
+    End Function
+
+    ' Print preview of the grid through the project's previewgrid.
+    Friend Sub pntgrid(ByVal g As DataGridView, ByVal title As String)
+        Dim p As New previewgrid
+        p.MyDataGridView = g
+        p.Title = title
+        p.PrintPreview()
+    End Sub
+
+    ' Export of the grid's table, as seek_wlz exports.
+    Friend Sub xlsgrid(ByVal g As DataGridView, ByVal title As String)
+        Dim t As DataTable = g.DataSource
+        If t Is Nothing Then Exit Sub
+        Dim ds As DataSet = t.DataSet
+        If ds Is Nothing Then
+            ds = New DataSet
+            ds.Tables.Add(t)
+        End If
+        lstool.out2xls(ds, "0", "导出_" & title & ".xls", _tmpps, True, True)
+        lstool.PC_KillProcess("EXCEL")
+    End Sub
+End Module
