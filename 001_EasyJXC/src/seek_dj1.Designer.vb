@@ -28,6 +28,8 @@ Partial Class seek_dj1
         Me.ComboBox2 = New System.Windows.Forms.ComboBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.ComboBox3 = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.ComboBox4 = New System.Windows.Forms.ComboBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -94,65 +96,83 @@ Partial Class seek_dj1
         Me.ComboBox3.FormattingEnabled = True
         Me.ComboBox3.Location = New System.Drawing.Point(356, 12)
         Me.ComboBox3.Name = "ComboBox3"
-        Me.ComboBox3.Size = New System.Drawing.Size(110, 20)
+        Me.ComboBox3.Size = New System.Drawing.Size(90, 20)
         Me.ComboBox3.TabIndex = 5
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(458, 16)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(41, 12)
+        Me.Label6.TabIndex = 6
+        Me.Label6.Text = "仓库："
+        '
+        'ComboBox4
+        '
+        Me.ComboBox4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox4.FormattingEnabled = True
+        Me.ComboBox4.Location = New System.Drawing.Point(500, 12)
+        Me.ComboBox4.Name = "ComboBox4"
+        Me.ComboBox4.Size = New System.Drawing.Size(90, 20)
+        Me.ComboBox4.TabIndex = 7
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(478, 16)
+        Me.Label4.Location = New System.Drawing.Point(602, 16)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(41, 12)
-        Me.Label4.TabIndex = 6
+        Me.Label4.TabIndex = 8
         Me.Label4.Text = "单位："
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(520, 12)
+        Me.TextBox1.Location = New System.Drawing.Point(644, 12)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(100, 21)
-        Me.TextBox1.TabIndex = 7
+        Me.TextBox1.Size = New System.Drawing.Size(90, 21)
+        Me.TextBox1.TabIndex = 9
         '
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(632, 16)
+        Me.Label5.Location = New System.Drawing.Point(746, 16)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(41, 12)
-        Me.Label5.TabIndex = 8
+        Me.Label5.TabIndex = 10
         Me.Label5.Text = "编号："
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(674, 12)
+        Me.TextBox2.Location = New System.Drawing.Point(788, 12)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(110, 21)
-        Me.TextBox2.TabIndex = 9
+        Me.TextBox2.Size = New System.Drawing.Size(90, 21)
+        Me.TextBox2.TabIndex = 11
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(796, 10)
+        Me.Button1.Location = New System.Drawing.Point(886, 10)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(60, 23)
-        Me.Button1.TabIndex = 10
+        Me.Button1.Size = New System.Drawing.Size(52, 23)
+        Me.Button1.TabIndex = 12
         Me.Button1.Text = "查询"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(862, 10)
+        Me.Button2.Location = New System.Drawing.Point(942, 10)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(60, 23)
-        Me.Button2.TabIndex = 11
+        Me.Button2.Size = New System.Drawing.Size(52, 23)
+        Me.Button2.TabIndex = 13
         Me.Button2.Text = "导出"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(928, 10)
+        Me.Button3.Location = New System.Drawing.Point(998, 10)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(60, 23)
-        Me.Button3.TabIndex = 12
+        Me.Button3.Size = New System.Drawing.Size(52, 23)
+        Me.Button3.TabIndex = 14
         Me.Button3.Text = "打印"
         Me.Button3.UseVisualStyleBackColor = True
         '
@@ -171,8 +191,8 @@ Partial Class seek_dj1
         Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView1.Location = New System.Drawing.Point(12, 42)
         Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.Size = New System.Drawing.Size(976, 330)
-        Me.DataGridView1.TabIndex = 13
+        Me.DataGridView1.Size = New System.Drawing.Size(1036, 330)
+        Me.DataGridView1.TabIndex = 15
         '
         'GroupBox2
         '
@@ -181,8 +201,8 @@ Partial Class seek_dj1
         Me.GroupBox2.Controls.Add(Me.DataGridView2)
         Me.GroupBox2.Location = New System.Drawing.Point(12, 380)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(976, 208)
-        Me.GroupBox2.TabIndex = 14
+        Me.GroupBox2.Size = New System.Drawing.Size(1036, 208)
+        Me.GroupBox2.TabIndex = 16
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "单据明细"
         '
@@ -201,14 +221,14 @@ Partial Class seek_dj1
         Me.DataGridView2.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView2.Location = New System.Drawing.Point(6, 20)
         Me.DataGridView2.Name = "DataGridView2"
-        Me.DataGridView2.Size = New System.Drawing.Size(964, 182)
-        Me.DataGridView2.TabIndex = 15
+        Me.DataGridView2.Size = New System.Drawing.Size(1024, 182)
+        Me.DataGridView2.TabIndex = 17
         '
         'seek_dj1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1000, 600)
+        Me.ClientSize = New System.Drawing.Size(1060, 600)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.Button3)
@@ -218,6 +238,8 @@ Partial Class seek_dj1
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.ComboBox4)
+        Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.ComboBox3)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.ComboBox2)
@@ -240,6 +262,8 @@ Partial Class seek_dj1
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label

@@ -13,25 +13,27 @@ Public Class seek_dj1
         ComboBox1.SelectedIndex = 0
         bindmonth(ComboBox2)
         bindwd(ComboBox3)
+        lstool.ComboBox_Bind_Data(ComboBox4, "select mc,dm from wd where zl=1 order by dm", True, "0")
     End Sub
 
     ''' <summary>
-    ''' Lists the documents: kind letter ("" all), month (0 the whole year), store ("" all), partner code
-    ''' or name part, number part. In columns sl0/jg0 and out columns sl1/jg1 are summed apart.
+    ''' Lists the documents: kind letter ("" all), month (0 the whole year), store and warehouse ("" all),
+    ''' partner code or name part, number part. The in columns sl0/jg0 and out columns sl1/jg1 are summed apart.
     ''' </summary>
-    Friend Function showdj(ByVal zl As String, ByVal m As Integer, ByVal wd As String, ByVal dw As String, ByVal bh As String) As DataTable
+    Friend Function showdj(ByVal zl As String, ByVal m As Integer, ByVal wd As String, ByVal ck As String, ByVal dw As String, ByVal bh As String) As DataTable
         Dim j As String = "jxc" & _yyyy
         Dim w As String = " where 1=1"
         Dim p As New List(Of Object)
         If zl <> "" Then w &= " and left(" & j & ".bh,1)=?" : p.Add(zl)
         If m > 0 Then w &= " and " & j & ".m=?" : p.Add(m)
         If wd <> "" Then w &= " and " & j & ".wd=?" : p.Add(CInt(wd))
+        If ck <> "" Then w &= " and " & j & ".ck=?" : p.Add(CInt(ck))
         If dw <> "" Then w &= " and (" & j & ".dw like ? or dw.dwmc like ?)" : p.Add("%" & dw & "%") : p.Add("%" & dw & "%")
         If bh <> "" Then w &= " and " & j & ".bh like ?" : p.Add("%" & bh & "%")
-        Dim t As DataTable = seekdt("select " & j & ".bh as 单据编号,min(" & j & ".rq) as 日期,wd.mc as 门店," & j & ".dw as 单位编码,dw.dwmc as 单位名称," & _
+        Dim t As DataTable = seekdt("select " & j & ".bh as 单据编号,min(" & j & ".rq) as 日期,wd.mc as 门店,c.mc as 仓库," & j & ".dw as 单位编码,dw.dwmc as 单位名称," & _
             "count(" & j & ".id) as 行数,sum(sl0) as 入库数量,sum(jg0) as 入库金额,sum(sl1) as 出库数量,sum(jg1) as 出库金额,max(jh) as jh " & _
-            "from (" & j & " left join wd on (" & j & ".wd=wd.dm and wd.zl=0)) left join dw on " & j & ".dw=dw.dm" & w & _
-            " group by " & j & ".bh,wd.mc," & j & ".dw,dw.dwmc order by " & j & ".bh", p.ToArray)
+            "from ((" & j & " left join wd on (" & j & ".wd=wd.dm and wd.zl=0)) left join wd as c on (" & j & ".ck=c.dm and c.zl=1))" & _
+            " left join dw on " & j & ".dw=dw.dm" & w & " group by " & j & ".bh,wd.mc,c.mc," & j & ".dw,dw.dwmc order by " & j & ".bh", p.ToArray)
         t.Columns.Add("计划")
         For Each r As DataRow In t.Rows
             If Val(r("jh") & "") <> 0 Then r("计划") = "计划"
@@ -42,7 +44,7 @@ Public Class seek_dj1
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        showdj(IIf(ComboBox1.SelectedIndex > 0, Mid(ComboBox1.Text, 1, 1), ""), ComboBox2.SelectedIndex, ComboBox3.SelectedValue & "", Trim(TextBox1.Text), Trim(TextBox2.Text))
+        showdj(IIf(ComboBox1.SelectedIndex > 0, Mid(ComboBox1.Text, 1, 1), ""), ComboBox2.SelectedIndex, ComboBox3.SelectedValue & "", ComboBox4.SelectedValue & "", Trim(TextBox1.Text), Trim(TextBox2.Text))
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
