@@ -5,7 +5,7 @@ Imports System.Data.OleDb
 Public Class easy
     Dim ds As New DataSet
     Dim soft As String
-    Public Function Encrypt(ByVal strText As String, Optional ByVal key As String = "CHANGEME") As String
+    Public Function Encrypt(ByVal strText As String, Optional ByVal key As String = "&%!@?,:*") As String
         Dim byKey() As Byte = {}
         Dim IV() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
         Try
@@ -21,7 +21,7 @@ Public Class easy
             Return ex.Message
         End Try
     End Function
-    Public Function Decrypt(ByVal strText As String, Optional ByVal key As String = "CHANGEME") As String
+    Public Function Decrypt(ByVal strText As String, Optional ByVal key As String = "&%!@?,:*") As String
         Dim byKey() As Byte = {}
         Dim IV() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
         Dim inputByteArray(strText.Length) As Byte
@@ -39,7 +39,7 @@ Public Class easy
             Return ex.Message
         End Try
     End Function
-    Public Function Xml2Array(ByVal XmlFileNane As String, Optional ByVal IsEncrypted As Boolean = False, Optional ByVal key As String = "CHANGEME") As System.Array
+    Public Function Xml2Array(ByVal XmlFileNane As String, Optional ByVal IsEncrypted As Boolean = False, Optional ByVal key As String = "&%!@?,:*") As System.Array
         Dim tempds As New DataSet
         tempds.ReadXml(XmlFileNane)
         Dim myStrings(,) As String = DataSet2ArrayList(tempds) '读取XML表的数据
