@@ -9,7 +9,7 @@ Partial Public Class sp_in
     Friend WithEvents LsDataGridViewdw As LSDataGridView.LSDataGridView
     Friend WithEvents Buttondw2 As System.Windows.Forms.Button
 
-    Dim mydsdw As DataSet
+    Dim mydsdw As New DataSet
     '删除单据编号为bh的单据中的记录
     Public Sub deldj(ByVal bh As String)
 

@@ -1,8 +1,8 @@
 Partial Public Class sp_in
     Inherits System.Windows.Forms.Form
 
-    Dim myds2 As DataSet
-    Dim spdf As String
+    Dim myds2 As New DataSet
+    Dim spdf As String = " dm as 商品编码,mc as 商品名称,xh as 型号,cs as 厂商,jldw as 单位,xsdj as 售价,ext1,ext2,ext3,ext4,ext5,ext6"
 
     Friend WithEvents Button12 As System.Windows.Forms.Button
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip

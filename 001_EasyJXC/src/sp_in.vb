@@ -23,8 +23,8 @@ Partial Public Class sp_in
     ''' </summary>
     Private issave As Boolean  '当前单据是否已保存
     Private myid As String
-    Private myds As DataSet
-    Private mydsolddj As DataSet
+    Private myds As New DataSet
+    Private mydsolddj As New DataSet
 
     ' The menus set the document kind before Show; Load and mkempty read it.
     Public Sub thiszl(ByVal myzl As String)
@@ -369,10 +369,10 @@ Partial Public Class sp_in
         Dim n As Integer
         Dim rsq As DataGridViewRow  '一行
 
-        For Each rsq In LsDataGridView2.Rows()
+        For Each rsq In LsDataGridView2.Rows().Cast(Of DataGridViewRow).ToArray()
             Dim dm As String = Trim(rsq.Cells("dm").Value & "")
             If dm = "" Then
-                LsDataGridView2.Rows.Remove(rsq)
+                CType(rsq.DataBoundItem, DataRowView).Delete()
             End If
         Next
 
@@ -572,7 +572,7 @@ Partial Public Class sp_in
         myds = lstool.DataSet_Create(tsql, "0")
         LsDataGridView2.DataSource = myds.Tables(0)
 
-        LsDataGridView2.Columns("ID").Visible = False
+        LsDataGridView2.Columns("id").Visible = False
 
         LsDataGridView2.Columns("dm").Width = 120
         LsDataGridView2.Columns("dm").HeaderText = "商品编码"

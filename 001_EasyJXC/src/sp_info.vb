@@ -1,7 +1,7 @@
 Partial Public Class sp_in
     Inherits System.Windows.Forms.Form
 
-    Dim mydsinfo As DataSet
+    Dim mydsinfo As New DataSet
 
     Friend WithEvents Button24 As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
