@@ -304,8 +304,8 @@ Partial Public Class sp_in
                 TextBox4.ReadOnly = True
                 TextBox15.ReadOnly = True
 
-                ComboBox0.SelectedValue = _userwd
-                ComboBox1.SelectedValue = _userck
+                ComboBox0.SelectedValue = CStr(_userwd)
+                ComboBox1.SelectedValue = CStr(_userck)
                 ComboBox2.Text = _users(1)
                 ComboBox3.Text = _users(1)
 
