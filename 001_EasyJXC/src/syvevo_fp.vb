@@ -102,7 +102,7 @@ Public Class syvevo_fp
         ' Both thumbnail lists are stored under zl=2, so they cannot be told apart afterwards.
         getthumb(3) '得到所有
         getthumb(4) '得到所有
-        sql = "select cp.thumb from cp where (sx2<>0 or sx3<>0 and cp.thumb<>'') and cp.thumb not in (select thumb from syvevo_tmp where zl=2)" '不相同 即未上传后自行删除 
+        sql = "select cp.thumb from cp where ((sx2<>0 or sx3<>0) and cp.thumb<>'') and cp.thumb not in (select thumb from syvevo_tmp where zl=2)" '不相同 即未上传后自行删除 
         ph = lstool.SQL_Select_Some_Records(sql, "0")
 
         ' These are row counts, not upper bounds. Button1_Click runs each pass whenever the count
@@ -176,7 +176,7 @@ Public Class syvevo_fp
             Dim sql As String
             ' The indexes of pp follow this column order. A new column must be added at the end,
             ' or every pp(n) below shifts.
-            sql = " select mc,xh,catid,jldw,tid,keywords,price,syvevo_gqsl,period,bz,updatetime,syvevo_sjid,dm,thumb  from cp where id=" & iid(i, 0)
+            sql = " select mc,xh,catid,jldw,tid,keywords,price,syvevo_gqsl,period,bz," & IIf(db = 0, "updatetime,syvevo_sjid", "updatetime1,syvevo_cpid") & ",dm,thumb  from cp where id=" & iid(i, 0)
             Dim pp() As String
             pp = lstool.SQL_Select_One_Record(sql)
             url = "http://www.syvevo.example/services/cpfb_set.php?cz=1&db=" & db & "&uid=" & _hy(0)
@@ -238,7 +238,7 @@ Public Class syvevo_fp
         For i = 0 To iid.GetUpperBound(0)
             ProgressBar1.Value = Math.Min(ProgressBar1.Maximum, ProgressBar1.Value + onerw)
             Dim sql As String
-            sql = " select mc,xh,catid,jldw,tid,keywords,price,syvevo_gqsl,period,bz,updatetime,syvevo_sjid,dm,thumb  from cp where id=" & iid(i, 0)
+            sql = " select mc,xh,catid,jldw,tid,keywords,price,syvevo_gqsl,period,bz," & IIf(db = 0, "updatetime,syvevo_sjid", "updatetime1,syvevo_cpid") & ",dm,thumb  from cp where id=" & iid(i, 0)
             Dim pp() As String
             pp = lstool.SQL_Select_One_Record(sql)
             url = "http://www.syvevo.example/services/cpfb_set.php?cz=2&db=" & db & "&uid=" & _hy(0)
