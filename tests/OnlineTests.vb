@@ -1,0 +1,131 @@
+' Online jobs: publishing (syvevo_fp), member settings (syvevo_hy) and the licence refusals. They
+' need the web stand-in (stubs/web) running and http_proxy pointing at it, as .ci/run sets them.
+Public Class OnlineTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "online" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly start As String = IO.Directory.GetCurrentDirectory()
+    ' A member id of its own, so what this run publishes is apart from any other run's.
+    Private ReadOnly uid As String = CStr(DateTime.Now.Ticks Mod 100000000)
+
+    ' Each test works on a database of its own: the config files and schema in a fresh working
+    ' folder, which also holds c:\temp (c:/temp under MONO_IOMAP).
+    Public Sub New()
+        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "db"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "c:/temp"))
+        Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
+        For Each f As String In {"valdalorrun.xml", "valdalorcfgs.xml", "db/schema.sql"}
+            IO.File.Copy(IO.Path.Combine(bin, f), IO.Path.Combine(dir, f))
+        Next
+        IO.Directory.SetCurrentDirectory(dir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            f.Dispose()
+        Next
+        IO.Directory.SetCurrentDirectory(start)
+    End Sub
+
+    ' Runs act, closing each message box it shows; the texts of the boxes, in order.
+    Private Shared Function Boxes(ByVal act As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       seen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ' Signs in as the program does (login, then its OK button) and gives the main window.
+    Private Shared Function SignIn(Optional ByVal boxes As List(Of String) = Nothing) As EasyJXC.EasyJXC
+        Dim f As New login
+        Dim seen As List(Of String) = OnlineTests.Boxes(Sub()
+                                                            f.Show()
+                                                            f.TextBox1.Text = "admin"
+                                                            f.TextBox2.Text = "admin123"
+                                                            f.Button1.PerformClick()
+                                                        End Sub)
+        If boxes IsNot Nothing Then boxes.AddRange(seen)
+        Return Application.OpenForms.OfType(Of EasyJXC.EasyJXC)().Last()
+    End Function
+
+    Private Sub SetMember(ByVal main As EasyJXC.EasyJXC, ByVal id As String, ByVal un As String, ByVal pwd As String)
+        main.会员设置ToolStripMenuItem.PerformClick()
+        Dim hy As syvevo_hy = main.MdiChildren.OfType(Of syvevo_hy)().Last()
+        hy.TextBox1.Text = id
+        hy.TextBox2.Text = un
+        hy.TextBox3.Text = pwd
+        hy.Button1.PerformClick()
+    End Sub
+
+    ' Opens 发布管理 (toolbar button 6) and gives the screen, its task count shown.
+    Private Shared Function OpenPublish(ByVal main As EasyJXC.EasyJXC) As syvevo_fp
+        main.ToolStripButton6.PerformClick()
+        Return main.MdiChildren.OfType(Of syvevo_fp)().Last()
+    End Function
+
+    Private Shared Function Cp(ByVal col As String, ByVal dm As String) As String
+        Return lstool.SQL_Select_One_Values("select " & col & " from cp where dm=@p0", "0", True, {dm})
+    End Function
+
+    <Fact>
+    Public Sub PublishUpdateAndRemoveFollowThePlatform()
+        Dim main As EasyJXC.EasyJXC = SignIn()
+        SetMember(main, uid, "shop", "secret")
+        ' A buy listing (sx3, platform list 0) and a product (sx2, list 1), neither with a thumbnail.
+        lstool.SQL_Update("insert into cp(dm,mc,sx3,updatetime) values('P1','甲',1,100)", "0")
+        lstool.SQL_Update("insert into cp(dm,mc,sx2,updatetime,updatetime1) values('P2','乙',1,100,200)", "0")
+
+        Dim fp As syvevo_fp = OpenPublish(main)
+        Assert.Equal("2", fp.Label11.Text)
+        Assert.Equal({"更新任务全部执行完毕！"}, Boxes(Sub() fp.Button1.PerformClick()))
+        Dim sjid As String = Cp("syvevo_sjid", "P1")
+        Dim cpid As String = Cp("syvevo_cpid", "P2")
+        Assert.True(Val(sjid) > 0 And Val(cpid) > 0)
+        fp.Close()
+
+        ' Change the product, take the listing off: one update, one removal.
+        lstool.SQL_Update("update cp set updatetime1=300 where dm='P2'", "0")
+        lstool.SQL_Update("update cp set sx3=0 where dm='P1'", "0")
+        fp = OpenPublish(main)
+        Assert.Equal("2", fp.Label11.Text)
+        Assert.Equal({"更新任务全部执行完毕！"}, Boxes(Sub() fp.Button1.PerformClick()))
+        Assert.Equal("0", Cp("syvevo_sjid", "P1"))
+        Assert.Equal(cpid, Cp("syvevo_cpid", "P2"))
+        fp.Close()
+
+        fp = OpenPublish(main)
+        Assert.Equal("0", fp.Label11.Text)
+        Assert.False(fp.Button1.Enabled)
+    End Sub
+
+    ' Member settings are kept for the next sign-in, which asks the membership service: it finds no
+    ' member, so the program stays unregistered.
+    <Fact>
+    Public Sub MemberSettingsReachTheNextSignInWhichIsRefused()
+        Dim main As EasyJXC.EasyJXC = SignIn()
+        ' Without a member id, 软件注册 opens the member settings instead.
+        Assert.Contains("请首先设置会员信息，正确无误后，软件才允许注册！", Boxes(Sub() main.ToolStripMenuItem26.PerformClick()))
+        Assert.Single(main.MdiChildren.OfType(Of syvevo_hy)())
+        SetMember(main, uid, "shop", "pass word")
+        main.Dispose()
+
+        Dim seen As New List(Of String)
+        SignIn(seen)
+        Assert.Equal({uid, "shop", "pass word"}, _hy)
+        Assert.Equal({"www.syvevo.com网上会员不存在，或会员密码出错！"}, seen)
+        Assert.False(_reged)
+    End Sub
+End Class
