@@ -128,4 +128,23 @@ Public Class OnlineTests
         Assert.Equal({"www.syvevo.com网上会员不存在，或会员密码出错！"}, seen)
         Assert.False(_reged)
     End Sub
+
+    ' The seldalia edition asks the licence service at sign-in (getreg.aspx, reached when the ping
+    ' of its host answers: the run maps www.seldalia.com to this machine). It refuses, so the stored
+    ' registration code is wiped and the program stays unregistered.
+    <Fact>
+    Public Sub LicenceServiceRefusesAtSignIn()
+        Dim ds As New DataSet
+        ds.ReadXml("valdalorrun.xml")
+        ds.Tables(0).Rows(0)("host") = lstool.Encrypt("www.seldalia.com", "&%!@?,:*")
+        ds.WriteXml("valdalorrun.xml")
+        lstool.SQL_Update("update valdalor set reg=@p0", "0", {"ABCDE"})
+
+        Dim seen As New List(Of String)
+        SignIn(seen)
+        Assert.True(_seldalia)
+        Assert.Equal("", lstool.SQL_Select_One_Values("select reg from valdalor", "0"))
+        Assert.False(_reged)
+        Assert.Equal({"软件尚未注册，欢迎注册使用本软件！"}, seen)
+    End Sub
 End Class
