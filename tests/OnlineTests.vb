@@ -147,4 +147,17 @@ Public Class OnlineTests
         Assert.False(_reged)
         Assert.Equal({"软件尚未注册，欢迎注册使用本软件！"}, seen)
     End Sub
+
+    ' Sign-in and 关于本软件 show the welcome picture with the company and the user's store contact.
+    <Fact>
+    Public Sub WelcomeShowsCompanyAndStoreContact()
+        lstool.SQL_Update("update wd set dz=@p0, dh=@p1 where zl=0 and dm=1", "0", {"中山路1号", "12345"})
+        Dim main As EasyJXC.EasyJXC = SignIn()
+        Dim text As String = "我的公司" & vbCrLf & "地址：中山路1号" & vbCrLf & "电话：12345"
+        Assert.Equal(text, Application.OpenForms.OfType(Of welcome)().Single().Label1.Text)
+        main.关于本软件ToolStripMenuItem.PerformClick()
+        Dim w As welcome = main.MdiChildren.OfType(Of welcome)().Single()
+        Assert.Equal(text, w.Label1.Text)
+        Assert.NotNull(w.PictureBox1.Image)
+    End Sub
 End Class
