@@ -120,6 +120,12 @@ Public Class OnlineTests
         Assert.Contains("请首先设置会员信息，正确无误后，软件才允许注册！", Boxes(Sub() main.ToolStripMenuItem26.PerformClick()))
         Assert.Single(main.MdiChildren.OfType(Of syvevo_hy)())
         SetMember(main, uid, "shop", "pass word")
+        ' With one, 软件注册 opens registration, which takes no made-up code.
+        Assert.Empty(Boxes(Sub() main.ToolStripMenuItem26.PerformClick()))
+        Dim reg As sys_reg = main.MdiChildren.OfType(Of sys_reg)().Single()
+        Assert.True(reg.Button5.Enabled)
+        reg.MaskedTextBox1.Text = "AAAAA-AAAAA-AAAAA-AAAAA-AAAAA-AAAAA"
+        Assert.Equal({"注册码错误"}, Boxes(Sub() reg.Button5.PerformClick()))
         main.Dispose()
 
         Dim seen As New List(Of String)
