@@ -16,15 +16,13 @@ Public Class seek_cwzk
         Dim p As New List(Of Object)
         Dim mj As String = "", ms As String = ""
         If m > 0 Then
-            mj = " and " & j & ".m=?" : ms = " and " & s & ".m=?"
-            p.AddRange(New Object() {m, m, m, m})
+            mj = " and " & j & ".m=" & par(p, m) : ms = " and " & s & ".m=@p0"
         End If
         Dim xs As String = " from " & j & " where " & j & ".wd=wd.dm and left(" & j & ".bh,1) in ('K','L','M')" & mj & ")"
-        If wd <> "" Then p.Add(CInt(wd))
         Dim t As DataTable = seekdt("select mc as 门店,(select sum(jg1)" & xs & " as 销售收入,(select sum(cbjg)" & xs & " as 销售成本," & _
             "(select sum(jg0) from " & s & " where " & s & ".wd=wd.dm" & ms & ") as 其他收入," & _
             "(select sum(jg1) from " & s & " where " & s & ".wd=wd.dm" & ms & ") as 其他支出 from wd where zl=0" & _
-            IIf(wd = "", "", " and dm=?") & " order by dm", p.ToArray)
+            If(wd = "", "", " and dm=" & par(p, CInt(wd))) & " order by dm", p.ToArray)
         t.Columns.Add("毛利", GetType(Double)).SetOrdinal(3)
         t.Columns.Add("经营结果", GetType(Double))
         For Each r As DataRow In t.Rows

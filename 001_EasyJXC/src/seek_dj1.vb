@@ -24,19 +24,19 @@ Public Class seek_dj1
         Dim j As String = "jxc" & _yyyy
         Dim w As String = " where 1=1"
         Dim p As New List(Of Object)
-        If zl <> "" Then w &= " and left(" & j & ".bh,1)=?" : p.Add(zl)
-        If m > 0 Then w &= " and " & j & ".m=?" : p.Add(m)
-        If wd <> "" Then w &= " and " & j & ".wd=?" : p.Add(CInt(wd))
-        If ck <> "" Then w &= " and " & j & ".ck=?" : p.Add(CInt(ck))
-        If dw <> "" Then w &= " and (" & j & ".dw like ? or dw.dwmc like ?)" : p.Add("%" & dw & "%") : p.Add("%" & dw & "%")
-        If bh <> "" Then w &= " and " & j & ".bh like ?" : p.Add("%" & bh & "%")
-        Dim t As DataTable = seekdt("select " & j & ".bh as 单据编号,min(" & j & ".rq) as 日期,wd.mc as 门店,c.mc as 仓库," & j & ".dw as 单位编码,dw.dwmc as 单位名称," & _
+        If zl <> "" Then w &= " and left(" & j & ".bh,1)=" & par(p, zl)
+        If m > 0 Then w &= " and " & j & ".m=" & par(p, m)
+        If wd <> "" Then w &= " and " & j & ".wd=" & par(p, CInt(wd))
+        If ck <> "" Then w &= " and " & j & ".ck=" & par(p, CInt(ck))
+        If dw <> "" Then w &= " and (" & j & ".dw like " & par(p, "%" & dw & "%") & " or dw.dwmc like @p" & (p.Count - 1) & ")"
+        If bh <> "" Then w &= " and " & j & ".bh like " & par(p, "%" & bh & "%")
+        Dim t As DataTable = seekdt("select " & j & ".bh as 单据编号,left(min(" & j & ".rq),10) as 日期,wd.mc as 门店,c.mc as 仓库," & j & ".dw as 单位编码,dw.dwmc as 单位名称," & _
             "count(" & j & ".id) as 行数,sum(sl0) as 入库数量,sum(jg0) as 入库金额,sum(sl1) as 出库数量,sum(jg1) as 出库金额,max(jh) as jh " & _
             "from ((" & j & " left join wd on (" & j & ".wd=wd.dm and wd.zl=0)) left join wd as c on (" & j & ".ck=c.dm and c.zl=1))" & _
             " left join dw on " & j & ".dw=dw.dm" & w & " group by " & j & ".bh,wd.mc,c.mc," & j & ".dw,dw.dwmc order by " & j & ".bh", p.ToArray)
         t.Columns.Add("计划")
         For Each r As DataRow In t.Rows
-            If Val(r("jh") & "") <> 0 Then r("计划") = "计划"
+            If nz(r("jh")) <> 0 Then r("计划") = "计划"
         Next
         t.Columns.Remove("jh")
         DataGridView2.DataSource = Nothing

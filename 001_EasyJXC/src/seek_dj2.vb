@@ -25,10 +25,10 @@ Public Class seek_dj2
         Dim s As String = IIf(zl = 0, "收", "付")
         Dim w As String = " where left(" & j & ".bh,1) in " & IIf(zl = 0, "('K','L','M','V')", "('A','B','U')")
         Dim p As New List(Of Object)
-        If m > 0 Then w &= " and " & j & ".m=?" : p.Add(m)
-        If wd <> "" Then w &= " and " & j & ".wd=?" : p.Add(CInt(wd))
-        If dw <> "" Then w &= " and (" & j & ".dw like ? or dw.dwmc like ?)" : p.Add("%" & dw & "%") : p.Add("%" & dw & "%")
-        Dim t As DataTable = seekdt("select " & j & ".rq as 日期,wd.mc as 门店," & j & ".bh as 票据编号,dw.dwmc as 单位名称," & j & ".zffs as 方式," & _
+        If m > 0 Then w &= " and " & j & ".m=" & par(p, m)
+        If wd <> "" Then w &= " and " & j & ".wd=" & par(p, CInt(wd))
+        If dw <> "" Then w &= " and (" & j & ".dw like " & par(p, "%" & dw & "%") & " or dw.dwmc like @p" & (p.Count - 1) & ")"
+        Dim t As DataTable = seekdt("select left(cstr(" & j & ".rq),10) as 日期,wd.mc as 门店," & j & ".bh as 票据编号,dw.dwmc as 单位名称," & j & ".zffs as 方式," & _
             j & ".hk as 货款," & j & ".zk as 折扣," & j & ".jf as 应" & s & "金额," & j & ".df as 实" & s & "金额," & j & ".yg as 差额," & j & ".lr as 经办人," & j & ".bz as 备注" & _
             " from (" & j & " left join wd on (" & j & ".wd=wd.dm and wd.zl=0)) left join dw on " & j & ".dw=dw.dm" & w & " order by " & j & ".bh", p.ToArray)
         Return gridsum(DataGridView1, t, "单位名称", "货款,折扣,应" & s & "金额,实" & s & "金额,差额")

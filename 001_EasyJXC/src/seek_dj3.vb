@@ -19,10 +19,10 @@ Public Class seek_dj3
         Dim j As String = "szz" & _yyyy
         Dim w As String = " where 1=1"
         Dim p As New List(Of Object)
-        If m > 0 Then w &= " and " & j & ".m=?" : p.Add(m)
-        If wd <> "" Then w &= " and " & j & ".wd=?" : p.Add(CInt(wd))
-        If sfzl <> "" Then w &= " and " & j & ".sfzl=?" : p.Add(sfzl)
-        Dim t As DataTable = seekdt("select " & j & ".rq as 日期,wd.mc as 门店," & j & ".sfzl as 种类," & j & ".bz as 说明," & _
+        If m > 0 Then w &= " and " & j & ".m=" & par(p, m)
+        If wd <> "" Then w &= " and " & j & ".wd=" & par(p, CInt(wd))
+        If sfzl <> "" Then w &= " and " & j & ".sfzl=" & par(p, sfzl)
+        Dim t As DataTable = seekdt("select left(cstr(" & j & ".rq),10) as 日期,wd.mc as 门店," & j & ".sfzl as 种类," & j & ".bz as 说明," & _
             j & ".jg0 as 收入," & j & ".jg1 as 支出," & j & ".lr as 输入 from " & j & " left join wd on (" & j & ".wd=wd.dm and wd.zl=0)" & w & _
             " order by " & j & ".rq," & j & ".id", p.ToArray)
         Return gridsum(DataGridView1, t, "说明", "收入,支出")

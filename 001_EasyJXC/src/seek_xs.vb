@@ -17,8 +17,8 @@ Public Class seek_xs
         Dim j As String = "jxc" & _yyyy
         Dim w As String = " where left(" & j & ".bh,1) in ('K','L','M')"
         Dim p As New List(Of Object)
-        If m > 0 Then w &= " and " & j & ".m=?" : p.Add(m)
-        If wd <> "" Then w &= " and " & j & ".wd=?" : p.Add(CInt(wd))
+        If m > 0 Then w &= " and " & j & ".m=" & par(p, m)
+        If wd <> "" Then w &= " and " & j & ".wd=" & par(p, CInt(wd))
         Dim g As String = Choose(by + 1, j & ".cp,cp.mc", j & ".dw,dw.dwmc", j & ".ry1")
         Dim k As String = Choose(by + 1, j & ".cp as 编码,cp.mc as 名称", j & ".dw as 编码,dw.dwmc as 名称", j & ".ry1 as 业务员")
         Dim f As String = Choose(by + 1, " left join cp on " & j & ".cp=cp.dm", " left join dw on " & j & ".dw=dw.dm", "")

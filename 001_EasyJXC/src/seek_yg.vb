@@ -14,12 +14,13 @@ Public Class seek_yg
     ' Store wd ("" all stores).
     Friend Function showyg(ByVal wd As String) As DataTable
         Dim w As String = "wlz" & _yyyy, s As String = "szz" & _yyyy
+        Dim p As New List(Of Object)
         Dim t As DataTable = seekdt("select mc as 门店,yg as 期初资金," & _
             "(select sum(df) from " & w & " where " & w & ".wd=wd.dm and left(bh,1) in ('K','L','M','V')) as 收款," & _
             "(select sum(df) from " & w & " where " & w & ".wd=wd.dm and left(bh,1) in ('A','B','U')) as 付款," & _
             "(select sum(jg0) from " & s & " where " & s & ".wd=wd.dm) as 其他收入," & _
             "(select sum(jg1) from " & s & " where " & s & ".wd=wd.dm) as 其他支出 from wd where zl=0" & _
-            IIf(wd = "", "", " and dm=?") & " order by dm", IIf(wd = "", New Object() {}, New Object() {CInt(wd)}))
+            If(wd = "", "", " and dm=" & par(p, CInt(wd))) & " order by dm", p.ToArray)
         t.Columns.Add("资金余额", GetType(Double))
         For Each r As DataRow In t.Rows
             r("资金余额") = nz(r("期初资金")) + nz(r("收款")) - nz(r("付款")) + nz(r("其他收入")) - nz(r("其他支出"))

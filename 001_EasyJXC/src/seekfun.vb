@@ -3,9 +3,15 @@
 ''' parameterised reads, the store and month filters, the total row, print and export of a grid.
 ''' </summary>
 Module seekfun
-    ' Runs sql with its ? placeholders taken in order from p, and returns the table.
+    ' Runs sql with its values p bound to @p0, @p1, … and returns the table.
     Friend Function seekdt(ByVal sql As String, ByVal ParamArray p() As Object) As DataTable
         Return lstool.DataSet_Create(sql, "0", p).Tables(0)
+    End Function
+
+    ' Adds v to the values p and returns its name in the SQL (@p0, @p1, …).
+    Friend Function par(ByVal p As List(Of Object), ByVal v As Object) As String
+        p.Add(v)
+        Return "@p" & (p.Count - 1)
     End Function
 
     ' The first value of a parameterised query, "" when there is none.

@@ -19,31 +19,31 @@ Public Class show_dj
         If y = "" Then y = _yyyy
         Dim f As String = IIf(InStr("KLMY", Mid(bh, 1, 1)) > 0 And bh <> "", "1", "0")
         Return seekdt("select cp as 商品编码,mc as 商品名称,xh as 规格型号,jldw as 单位,sl" & f & " as 数量,dj" & f & " as 单价,jg" & f & _
-            " as 金额,jxc" & y & ".bz as 备注 from jxc" & y & " left join cp on jxc" & y & ".cp=cp.dm where bh=? order by jxc" & y & ".id", bh)
+            " as 金额,jxc" & y & ".bz as 备注 from jxc" & y & " left join cp on jxc" & y & ".cp=cp.dm where bh=@p0 order by jxc" & y & ".id", bh)
     End Function
 
     Public Sub mydj(ByVal bh As String)
         mybh = bh
         Dim y As String = djyear(bh)
         If y = "" Then y = _yyyy
-        Dim h As DataTable = seekdt("select rq,wd,ck,dw,ydj,ry1,ry2,ry3,jh from jxc" & y & " where bh=? order by id", bh)
+        Dim h As DataTable = seekdt("select rq,wd,ck,dw,ydj,ry1,ry2,ry3,jh from jxc" & y & " where bh=@p0 order by id", bh)
         Dim k As Integer = InStr("ABCDEFGHIKLMXY", Mid(bh & " ", 1, 1))
         Dim mc As String = Split("单据,采购入库单,采购退库单,调拔出库单,调拔入库单,盘存调库单,拆分重组单,商品期初结存表,商品借入单,商品借出单,销售出库单,销售退货单,POS销售单,采购计划单,商品报价单", ",")(k)
         Label1.Text = mc & "  " & bh
         Me.Text = mc
         If h.Rows.Count > 0 Then
             Dim r As DataRow = h.Rows(0)
-            Label2.Text = "日期：" & r("rq") & "    门店：" & seekone("select mc from wd where zl=0 and dm=?", r("wd")) & _
-                "    仓库：" & seekone("select mc from wd where zl=1 and dm=?", r("ck")) & vbCrLf & _
-                "单位：" & r("dw") & " " & seekone("select dwmc from dw where dm=?", r("dw") & "") & "    源单号：" & r("ydj") & _
-                IIf(Val(r("jh") & "") <> 0, "    （计划）", "") & vbCrLf & _
+            Label2.Text = "日期：" & r("rq") & "    门店：" & seekone("select mc from wd where zl=0 and dm=@p0", r("wd")) & _
+                "    仓库：" & seekone("select mc from wd where zl=1 and dm=@p0", r("ck")) & vbCrLf & _
+                "单位：" & r("dw") & " " & seekone("select dwmc from dw where dm=@p0", r("dw") & "") & "    源单号：" & r("ydj") & _
+                IIf(nz(r("jh")) <> 0, "    （计划）", "") & vbCrLf & _
                 "经办：" & r("ry1") & "    验收：" & r("ry2") & "    记帐：" & r("ry3")
         Else
             Label2.Text = "未查到此单据！"
         End If
         Label3.Text = ""
         If InStr("ABKLM", Mid(bh, 1, 1)) > 0 And bh <> "" Then
-            Dim z As DataTable = seekdt("select hk,zk,jf,df,yg from wlz" & y & " where bh=?", bh)
+            Dim z As DataTable = seekdt("select hk,zk,jf,df,yg from wlz" & y & " where bh=@p0", bh)
             If z.Rows.Count > 0 Then
                 Dim s As String = IIf(InStr("AB", Mid(bh, 1, 1)) > 0, "付", "收")
                 Label3.Text = "货款：" & z.Rows(0)("hk") & "  折扣：" & z.Rows(0)("zk") & "  应" & s & "：" & z.Rows(0)("jf") & _
