@@ -59,12 +59,22 @@ Module seekfun
             r(lbl) = "===  合 计  ==="
             t.Rows.Add(r)
         End If
+        ' The number columns are right-aligned (and the numbers widened) whenever the grid makes its columns (a form not yet shown makes them later).
+        RemoveHandler g.DataBindingComplete, AddressOf alignnum
+        AddHandler g.DataBindingComplete, AddressOf alignnum
         g.DataSource = t
-        For Each c As String In cols.Split(","c)
-            If g.Columns.Contains(c) Then g.Columns(c).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Next
+        alignnum(g, Nothing)
         Return t
     End Function
+
+    Private Sub alignnum(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs)
+        For Each c As DataGridViewColumn In CType(sender, DataGridView).Columns
+            If c.Name.EndsWith("编号") Then c.Width = 120
+            If c.ValueType IsNot Nothing AndAlso Type.GetTypeCode(c.ValueType) >= TypeCode.Int16 AndAlso Type.GetTypeCode(c.ValueType) <= TypeCode.Decimal Then
+                c.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            End If
+        Next
+    End Sub
 
     ' Print preview of the grid through the project's previewgrid.
     Friend Sub pntgrid(ByVal g As DataGridView, ByVal title As String)
