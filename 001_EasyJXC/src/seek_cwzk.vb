@@ -15,9 +15,8 @@ Public Class seek_cwzk
         Dim j As String = "jxc" & _yyyy, s As String = "szz" & _yyyy
         Dim p As New List(Of Object)
         Dim mj As String = "", ms As String = ""
-        If m > 0 Then
-            mj = " and " & j & ".m=" & par(p, m) : ms = " and " & s & ".m=@p0"
-        End If
+        ' The month, when there is one, is @p0 in all four subqueries.
+        If m > 0 Then mj = " and " & j & ".m=" & par(p, m) : ms = " and " & s & ".m=@p0"
         Dim xs As String = " from " & j & " where " & j & ".wd=wd.dm and left(" & j & ".bh,1) in ('K','L','M')" & mj & ")"
         Dim t As DataTable = seekdt("select mc as 门店,(select sum(jg1)" & xs & " as 销售收入,(select sum(cbjg)" & xs & " as 销售成本," & _
             "(select sum(jg0) from " & s & " where " & s & ".wd=wd.dm" & ms & ") as 其他收入," & _

@@ -3,8 +3,6 @@
 ''' settlement row of wlz; the caller then shows the form (seek_wlz, seek_dj2).
 ''' </summary>
 Public Class show_dj
-    Dim mybh As String = ""
-
     ' The year is characters 5 to 8 of the number, as pntpz reads it; "" when they are not a year.
     Friend Shared Function djyear(ByVal bh As String) As String
         Dim y As String = Mid(bh, 5, 4)
@@ -23,7 +21,6 @@ Public Class show_dj
     End Function
 
     Public Sub mydj(ByVal bh As String)
-        mybh = bh
         Dim y As String = djyear(bh)
         If y = "" Then y = _yyyy
         Dim h As DataTable = seekdt("select rq,wd,ck,dw,ydj,ry1,ry2,ry3,jh from jxc" & y & " where bh=@p0 order by id", bh)
