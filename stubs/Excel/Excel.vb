@@ -131,56 +131,65 @@ Public Class Worksheet
         dlg.Show()
     End Sub
 
-    ' The sheet's rows as pages: 10 pt text on rows 14.25 pt high, columns as wide as their
-    ' set ColumnWidth or their longest text, shrunk together to the page width. A text runs on
-    ' over the empty cells to its right, as a merged label does (the last one in its row adds
-    ' nothing to its column's width), and is cut at the next one.
+    ' The sheet's rows as pages, on rows 14.25 pt high: columns as wide as their set ColumnWidth or
+    ' their longest text; a text runs on over the empty cells to its right (as a merged label
+    ' does), and the last of those columns widens until it fits. A sheet wider than the page is
+    ' printed smaller (10 pt text at full size), as fit-to-width does.
     Private Function Document() As PrintDocument
         Dim rows As List(Of String()) = Data.Select(Function(r) r.Select(Function(v) CStr(If(v, ""))).ToArray()).ToList()
         Dim ncol As Integer = rows.Select(Function(r) r.Length).DefaultIfEmpty(0).Max()
+        ' The column after the last one a cell's text may run over.
+        Dim spanEnd = Function(r As String(), c As Integer) As Integer
+                          Dim c2 As Integer = c + 1
+                          Do While c2 <= r.Length AndAlso r(c2 - 1) = ""
+                              c2 += 1
+                          Loop
+                          Return If(c2 > r.Length, ncol + 1, c2)
+                      End Function
         Dim pd As New PrintDocument With {.DocumentName = Name}
         Dim nextRow As Integer = 0
-        Dim fnt As New Font(FontFamily.GenericSansSerif, 10.0F)
         AddHandler pd.BeginPrint, Sub(s, e) nextRow = 0
         AddHandler pd.PrintPage,
             Sub(s As Object, e As PrintPageEventArgs)
                 Dim g As Graphics = e.Graphics
-                Dim digit As Single = g.MeasureString("0", fnt).Width
-                Dim w(ncol) As Single
-                For c As Integer = 1 To ncol
-                    If Widths.ContainsKey(c) Then
-                        w(c) = CSng(Widths(c)) * digit
-                    Else
+                g.PageUnit = GraphicsUnit.Point     ' libgdiplus measures and prints text in points whatever the unit
+                Dim m As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+                Dim f As Font = Nothing, w(ncol) As Single, size As Single = 10.0F
+                Do      ' measured again at each smaller size: text does not shrink in proportion
+                    f = New Font(FontFamily.GenericSansSerif, size)
+                    Dim digit As Single = g.MeasureString("0", f).Width
+                    For c As Integer = 1 To ncol
+                        w(c) = If(Widths.ContainsKey(c), CSng(Widths(c)) * digit, 4 * digit)
+                    Next
+                    For Each single1 As Boolean In {True, False}
                         For Each r As String() In rows
-                            If c <= r.Length AndAlso r(c - 1) <> "" AndAlso (c = ncol OrElse (c < r.Length AndAlso r(c) <> "")) Then
-                                w(c) = Math.Max(w(c), g.MeasureString(r(c - 1), fnt).Width + digit)
-                            End If
+                            For c As Integer = 1 To r.Length
+                                Dim c2 As Integer = spanEnd(r, c)
+                                If r(c - 1) = "" OrElse (c2 = c + 1) <> single1 OrElse (single1 AndAlso Widths.ContainsKey(c)) Then Continue For
+                                Dim need As Single = g.MeasureString(r(c - 1), f).Width + digit
+                                Dim have As Single = 0
+                                For i As Integer = c To c2 - 1
+                                    have += w(i)
+                                Next
+                                If need > have Then w(c2 - 1) += need - have
+                            Next
                         Next
-                        w(c) = Math.Max(w(c), 4 * digit)
-                    End If
-                Next
-                Dim k As Single = Math.Min(1.0F, e.MarginBounds.Width / Math.Max(1.0F, w.Sum()))
+                    Next
+                    If w.Sum() <= m.Width OrElse size < 4 Then Exit Do
+                    size = size * m.Width / w.Sum() - 0.2F
+                Loop
                 Dim x(ncol + 1) As Single
-                x(1) = e.MarginBounds.Left
+                x(1) = m.Left
                 For c As Integer = 1 To ncol
-                    x(c + 1) = x(c) + w(c) * k
+                    x(c + 1) = x(c) + w(c)
                 Next
-                Dim rowH As Single = 14.25F * 100.0F / 72.0F
-                Dim y As Single = e.MarginBounds.Top
-                Do While nextRow < rows.Count AndAlso y + rowH <= e.MarginBounds.Bottom
+                Dim rowH As Single = 14.25F
+                Dim y As Single = m.Top
+                Do While nextRow < rows.Count AndAlso y + rowH <= m.Bottom
                     Dim r As String() = rows(nextRow)
                     For c As Integer = 1 To r.Length
-                        If r(c - 1) = "" Then Continue For
-                        Dim c2 As Integer = c + 1
-                        Do While c2 <= r.Length AndAlso r(c2 - 1) = ""
-                            c2 += 1
-                        Loop
-                        Dim right As Single = If(c2 > r.Length, e.MarginBounds.Right, x(c2))
-                        Dim t As String = r(c - 1)
-                        Do While t.Length > 1 AndAlso g.MeasureString(t, fnt).Width > right - x(c)
-                            t = t.Substring(0, t.Length - 1)
-                        Loop
-                        g.DrawString(t, fnt, Brushes.Black, x(c), y)    ' (libgdiplus prints no text drawn into a rectangle)
+                        ' At a point: libgdiplus prints no text drawn into a rectangle.
+                        If r(c - 1) <> "" Then g.DrawString(r(c - 1), f, Brushes.Black, x(c), y)
                     Next
                     y += rowH
                     nextRow += 1
