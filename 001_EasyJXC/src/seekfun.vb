@@ -3,9 +3,15 @@
 ''' parameterised reads, the store and month filters, the total row, print and export of a grid.
 ''' </summary>
 Module seekfun
-    ' Runs sql with its ? placeholders taken in order from p, and returns the table.
+    ' Runs sql with its values p bound to @p0, @p1, … and returns the table.
     Friend Function seekdt(ByVal sql As String, ByVal ParamArray p() As Object) As DataTable
         Return lstool.DataSet_Create(sql, "0", p).Tables(0)
+    End Function
+
+    ' Adds v to the values p and returns its name in the SQL (@p0, @p1, …).
+    Friend Function par(ByVal p As List(Of Object), ByVal v As Object) As String
+        p.Add(v)
+        Return "@p" & (p.Count - 1)
     End Function
 
     ' The first value of a parameterised query, "" when there is none.
@@ -53,12 +59,22 @@ Module seekfun
             r(lbl) = "===  合 计  ==="
             t.Rows.Add(r)
         End If
+        ' The number columns are right-aligned (and the numbers widened) whenever the grid makes its columns (a form not yet shown makes them later).
+        RemoveHandler g.DataBindingComplete, AddressOf alignnum
+        AddHandler g.DataBindingComplete, AddressOf alignnum
         g.DataSource = t
-        For Each c As String In cols.Split(","c)
-            If g.Columns.Contains(c) Then g.Columns(c).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Next
+        alignnum(g, Nothing)
         Return t
     End Function
+
+    Private Sub alignnum(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs)
+        For Each c As DataGridViewColumn In CType(sender, DataGridView).Columns
+            If c.Name.EndsWith("编号") Then c.Width = 120
+            If c.ValueType IsNot Nothing AndAlso Type.GetTypeCode(c.ValueType) >= TypeCode.Int16 AndAlso Type.GetTypeCode(c.ValueType) <= TypeCode.Decimal Then
+                c.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            End If
+        Next
+    End Sub
 
     ' Print preview of the grid through the project's previewgrid.
     Friend Sub pntgrid(ByVal g As DataGridView, ByVal title As String)
