@@ -1,13 +1,15 @@
 ' Stand-in for the maker's helper library LS_CS (see LSFun.vb): printing and export of a
 ' DataSet. out2xls writes a workbook file in the Excel stand-in's format (UTF-8, tab-separated,
 ' a line a row); DataSet_Pnt lays the DataSet out on such a sheet and prints it through the
-' Excel stand-in (stubs/Excel), which prints 10 pt text on rows 14.25 pt high.
+' Excel stand-in (stubs/Excel), which prints 10 pt text on rows 14.25 pt high: the FontSize and
+' RowHeight that every caller passes.
 Partial Public Class LSFun
 
     ' Prints table tb of ds: the title, the unit name, the headers and the rows of the columns
     ' listed in cols(0) (all columns when cols is Nothing), headed by cols(1) and as wide as
-    ' cols(2) in characters; with total, a last row of the sums of the number columns.
-    ' preview opens the stand-in's preview window instead of printing straight away.
+    ' cols(2) in characters. preview opens the stand-in's preview window instead of printing
+    ' straight away. total (页下合计): the callers' tables end in their own total row, which
+    ' prints as the last line; the stand-in adds none of its own.
     Public Shared Sub DataSet_Pnt(ByVal ds As DataSet, ByVal tb As String, ByVal dwmc As String, ByVal title As String,
                                   ByVal cols() As String, ByVal RowHeight As Double, ByVal FontSize As Double,
                                   ByVal preview As Boolean, ByVal total As Boolean)
@@ -30,12 +32,6 @@ Partial Public Class LSFun
         For Each r As DataRow In t.Rows
             lines.Add(idx.Select(Function(c) CStr(If(IsDBNull(r(c)), "", r(c)))).ToArray())
         Next
-        If total Then
-            Dim sums() As String = idx.Select(Function(c) If(IsNumber(t.Columns(c)), CStr(t.Rows.Cast(Of DataRow).Sum(Function(r) If(IsDBNull(r(c)), 0D, CDec(r(c))))), "")).ToArray()
-            If sums.Length > 0 AndAlso sums(0) = "" Then sums(0) = "合计"
-            lines.Add(sums)
-        End If
-
         Dim fn As String = IO.Path.Combine(IO.Path.GetTempPath(), "ls_pnt.xls")
         WriteSheet(fn, lines)
         Dim app As New Microsoft.Office.Interop.Excel.ApplicationClass()
@@ -64,10 +60,6 @@ Partial Public Class LSFun
         Next
         WriteSheet(fn, lines)
         Return fn
-    End Function
-
-    Private Shared Function IsNumber(ByVal c As DataColumn) As Boolean
-        Return c.DataType Is GetType(Double) OrElse c.DataType Is GetType(Decimal) OrElse c.DataType Is GetType(Single)
     End Function
 
     Private Shared Sub WriteSheet(ByVal fn As String, ByVal lines As List(Of String()))
