@@ -16,21 +16,23 @@ Public Class PrintTests
         Return File.ReadAllLines(_tmpps & name).Select(Function(l) l.Split(ControlChars.Tab)).ToArray()
     End Function
 
-    ' The text of the PDFs that appear in ~/PDF beside the ones in before, waiting for n of them.
-    Private Function NewPdfs(ByVal before As String(), ByVal n As Integer) As String()
+    ' The text of the PDFs that appear in ~/PDF beside the ones in before and hold mark, waiting
+    ' up to a minute for n of them (cups-pdf writes them after the job has gone).
+    Private Function NewPdfs(ByVal before As String(), ByVal mark As String, ByVal n As Integer) As String()
         Dim dir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim found As String() = {}
         For t = 1 To 120
-            If Directory.Exists(dir) Then found = Directory.GetFiles(dir, "*.pdf").Except(before).ToArray()
+            If Directory.Exists(dir) Then found = Directory.GetFiles(dir, "*.pdf").Except(before).Select(AddressOf PdfText).Where(Function(x) x.Contains(mark)).ToArray()
             If found.Length >= n Then Exit For
             Threading.Thread.Sleep(500)
         Next
-        Threading.Thread.Sleep(1000)
-        Return found.Select(Function(f)
-                                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                                Dim s = p.StandardOutput.ReadToEnd() : p.WaitForExit()
-                                Return s
-                            End Function).ToArray()
+        Return found
+    End Function
+
+    Private Function PdfText(ByVal f As String) As String
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim s = p.StandardOutput.ReadToEnd() : p.WaitForExit()
+        Return s
     End Function
 
     <Fact>
@@ -65,7 +67,7 @@ Public Class PrintTests
         Assert.Equal("采购：张三   收货：李四   记帐：王五", s(15)(5))
 
         ' Both pages reach the printer; the first ends on the subtotal of its ten lines.
-        Dim pages = NewPdfs(before, 2).OrderBy(Function(t) t.Contains("(2/2)")).ToArray()
+        Dim pages = NewPdfs(before, bh, 2).OrderBy(Function(t) t.Contains("(2/2)")).ToArray()
         Assert.Equal(2, pages.Length)
         Assert.Contains(bh & "(1/2)", pages(0))
         Assert.Matches("小计\s+55\s+110", pages(0))
