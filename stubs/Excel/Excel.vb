@@ -1,13 +1,9 @@
 ' Stand-in for Microsoft Excel (a host program that can't be had), reached as
-' Microsoft.Office.Interop.Excel. Only the members the program calls are here.
+' Microsoft.Office.Interop.Excel. Only the members the program (and LSFun.DataSet_Pnt) call are here.
 ' A workbook file is UTF-8 tab-separated text: a line a row, one sheet per file.
 ' PrintOut sends the sheet's rows to the default printer (System.Drawing.Printing).
 ' PrintPreview opens a non-modal print preview window of the same pages (its toolbar button
 ' prints them) and returns at once, so no caller and no test waits on it.
-Imports System.Drawing
-Imports System.Drawing.Printing
-Imports System.IO
-Imports System.Windows.Forms
 
 Public Class Application
     Public Property DisplayAlerts As Boolean = True
