@@ -138,7 +138,7 @@ Public Class easy
             upsys()
         End If
         Dim myNewProcess As New Process
-        myNewProcess.StartInfo.FileName = soft
+        myNewProcess.StartInfo.FileName = Trim(mystrarr(0, 2))
         myNewProcess.Start()
         Application.Exit()
     End Sub

@@ -303,6 +303,7 @@ Module server
             w.WriteStartElement("Fault", "http://schemas.xmlsoap.org/soap/envelope/")
             w.WriteElementString("faultcode", "soap:Server")
             w.WriteElementString("faultstring", fault)
+            w.WriteElementString("detail", fault)
             w.WriteEndElement()
         Else
             w.WriteStartElement(op & "Response", NS)
