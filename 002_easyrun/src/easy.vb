@@ -86,6 +86,8 @@ Public Class easy
             myProcesses = Process.GetProcesses
             For Each myProcess In myProcesses
                 prostr = myProcess.ProcessName.ToLower
+                ' Under Mono a program runs as mono-sgen: its name is the exe that follows on the command line.
+                If prostr.StartsWith("mono") Then prostr = LCase(Path.GetFileNameWithoutExtension(Split(File.ReadAllText("/proc/" & myProcess.Id & "/cmdline"), vbNullChar)(1)))
                 If prostr = tempkpn Then
                     myProcess.Kill()
                 End If
