@@ -1,5 +1,5 @@
 ' Online jobs: publishing (syvevo_fp), member settings (syvevo_hy) and the licence refusals. They
-' need the web stand-in (stubs/web) running and http_proxy pointing at it, as .ci/run sets them.
+' need the web stand-in (stubs/web), which WebStub starts on the port that http_proxy names.
 Public Class OnlineTests
     Implements IDisposable
 
@@ -11,6 +11,7 @@ Public Class OnlineTests
     ' Each test works on a database of its own: the config files and schema in a fresh working
     ' folder, which also holds c:\temp (c:/temp under MONO_IOMAP).
     Public Sub New()
+        WebStub.Start()
         IO.Directory.CreateDirectory(IO.Path.Combine(dir, "db"))
         IO.Directory.CreateDirectory(IO.Path.Combine(dir, "c:/temp"))
         Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
