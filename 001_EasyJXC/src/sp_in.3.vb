@@ -35,7 +35,7 @@ Partial Public Class sp_in
             mykc = easyjxcfun.lstool.SQL_Select_One_Record("select id,kcsl,kcdj from cp_my where  ck=" & ck & " and cpdm='" & Replace(dm, "'", "''") & "'", "0")
             ' For these document kinds the unit price is prefilled with the stock cost price.
             If zl = "C" Or zl = "D" Or zl = "E" Or zl = "F" Or zl = "H" Or zl = "I" Then
-                TextBox9.Text = mykc(2)
+                TextBox9.Text = Val(mykc(2))
             End If
 
             If fx = "0" Then
