@@ -75,7 +75,7 @@ Public Class hk_sz
             TextBox2.Text = tmp(5)
             ComboBox0.SelectedValue = tmp(2)
             ComboBox4.Text = tmp(4)
-            TextBox2.Text = tmp(5)
+            TextBox11.Text = tmp(9)
             TextBox5.Text = tmp(7)
             Labeldw.Text = Trim(lstool.SQL_Select_One_Values("select dwmc from dw where  dm='" & Replace(tmp(5), "'", "''") & "'  ", "0", True) & "")
             DateTimePicker1.Value = CDate(tmp(11))
