@@ -43,7 +43,7 @@ Public Class qtsz
         myds = lstool.DataSet_Create(mystr, "0")
 
         DataGridView1.DataSource = myds.Tables(0)
-        DataGridView1.Columns("ID").Visible = False
+        DataGridView1.Columns("id").Visible = False
         DataGridView1.Columns("rq").HeaderText = "日期"
         DataGridView1.Columns("rq").Width = 80
         DataGridView1.Columns("mc").Width = 80

@@ -121,9 +121,9 @@ Partial Public Class LSFun
         For Each r As DataRow In src.Rows
             t.ImportRow(r)
         Next
-        lc.DataSource = t
         lc.DisplayMember = t.Columns(0).ColumnName
         lc.ValueMember = t.Columns(Math.Min(1, t.Columns.Count - 1)).ColumnName
+        lc.DataSource = t
     End Sub
 
     '—— connection ——
