@@ -34,7 +34,7 @@ Public Class wlz_qcjc
         myds.Clear()
         myds = lstool.DataSet_Create(mysql, "0")
         DataGridView1.DataSource = myds.Tables(0)
-        DataGridView1.Columns("ID").Visible = False
+        DataGridView1.Columns("id").Visible = False
         DataGridView1.Columns("dw").Width = 80
         DataGridView1.Columns("dw").HeaderText = "编码"
         DataGridView1.Columns("dwmc").Width = 180
