@@ -9,7 +9,7 @@ Public Class qczj
         myds.Clear()
         myds = lstool.DataSet_Create(wdsq, "0")
         DataGridView2.DataSource = myds.Tables(0)
-        DataGridView2.Columns("ID").Visible = False
+        DataGridView2.Columns("id").Visible = False
         DataGridView2.Columns("mc").ReadOnly = True
         DataGridView2.Columns("mc").Width = 180
         DataGridView2.Columns("mc").HeaderText = "门店"
