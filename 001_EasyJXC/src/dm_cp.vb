@@ -126,7 +126,7 @@ Public Class dm_cp
         DataGridView1.DataSource = myds.Tables(0)
         ' Columns are found by the names in nr, so renaming a field there without changing these
         ' lines makes the lookup fail.
-        DataGridView1.Columns("ID").Visible = False
+        DataGridView1.Columns("id").Visible = False
         DataGridView1.Columns("zl").Width = 60
         DataGridView1.Columns("zl").HeaderText = "分类"
         DataGridView1.Columns("dm").Width = 80
