@@ -1,0 +1,249 @@
+' Issue 6's screens, opened from the main window's menus and used as a person would.
+Public Class ScreensTests
+    Implements IDisposable
+    Private main As EasyJXC.EasyJXC
+
+    Public Sub New()
+        TestEnv.Fresh()
+        Sql("insert into wd(zl,dm,mc) values(1,2,'二仓')")
+        Sql("insert into dw(dm,dwmc,zl) values('C02','客户二',0),('S01','供应一',1)")
+        Sql("insert into dm_tree(id,zl,fatherid,mc,sn) values(1,0,0,'食品',0),(2,0,1,'饼干',41),(3,0,0,'饮料',0)")
+        Sql("insert into cp(dm,mc,fl) values('P1','饼一',2),('P2','水一',3)")
+        Sql("insert into cp_my(ck,cpdm,kcsl,kcjg) values(1,'P1',10,20),(2,'P1',5,10),(1,'P2',4,10)")
+        Sql("update cp_ext set mc='产地' where dm='ext2'")
+        SignIn()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            f.Dispose()
+        Next
+    End Sub
+
+    Private Shared Sub Sql(ByVal s As String)
+        lstool.SQL_Update(s, "0")
+    End Sub
+
+    Private Shared Function Q(ByVal s As String) As String
+        Return lstool.SQL_Select_One_Values(s, "0")
+    End Function
+
+    ' Runs act, answering each message box it shows; the texts of the boxes.
+    Private Shared Function Boxes(ByVal act As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim seen As New List(Of String), t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
+                                   seen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                   f.DialogResult = answer
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    Private Sub SignIn(Optional ByVal pwd As String = "admin123")
+        Dispose()
+        Dim f As New login
+        Boxes(Sub()
+                  f.Show()
+                  f.TextBox1.Text = "admin"
+                  f.TextBox2.Text = pwd
+                  f.Button1.PerformClick()
+              End Sub)
+        main = Application.OpenForms.OfType(Of EasyJXC.EasyJXC)().FirstOrDefault()
+    End Sub
+
+    Private Function Open(Of T As Form)(ByVal item As ToolStripMenuItem) As T
+        Boxes(AddressOf item.PerformClick)
+        Return main.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    ' The screen's own handler of a (double) click on grid row r or on tree node n.
+    Private Shared Sub Fire(ByVal f As Form, ByVal handler As String, ByVal e As EventArgs)
+        f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, e})
+    End Sub
+
+    Private Shared Sub Row(ByVal f As Form, ByVal g As DataGridView, ByVal r As Integer, ByVal handler As String)
+        g.CurrentCell = g(1, r)
+        Fire(f, handler, New DataGridViewCellEventArgs(1, r))
+    End Sub
+
+    Private Shared Sub Node(ByVal f As Form, ByVal n As TreeNode, ByVal handler As String)
+        Fire(f, handler, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0))
+    End Sub
+
+    Private Shared Function Col(ByVal g As DataGridView, ByVal c As String) As String
+        Return String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(c).FormattedValue))
+    End Function
+
+    <Fact>
+    Public Sub ReceiptMovesTheCustomersBalanceAndAnEditKeepsItsNote()
+        Dim f = Open(Of hk_sz)(main.收销售货款ToolStripMenuItem)
+        Boxes(Sub()
+                  f.Button1.PerformClick()
+                  f.TextBox2.Text = "二" : f.TextBox2.Focus() : f.TextBox5.Focus()
+                  Row(f, f.LsDataGridViewdw, 0, "LsDataGridViewdw_CellDoubleClick")
+                  f.TextBox5.Text = "12.5" : f.TextBox11.Text = "定金" : f.Button5.PerformClick()
+                  f.Button1.PerformClick()
+                  f.TextBox2.Text = "C02" : f.TextBox5.Text = "7" : f.Button5.PerformClick()
+              End Sub)
+        Assert.Equal("12.5,7,19.5", Col(f.DataGridView1, "df"))
+        Row(f, f.DataGridView1, 0, "DataGridView1_DoubleClick")
+        f.TextBox5.Text = "20"
+        Boxes(AddressOf f.Button5.PerformClick)
+        Assert.Equal("定金", Q("select bz from wlz" & _yyyy & " where df=20"))
+        Row(f, f.DataGridView1, 1, "DataGridView1_DoubleClick")
+        Fire(f, "Labeldw_Click", EventArgs.Empty)
+        Assert.EndsWith("应收金额：-27", f.Label38.Text)
+        Boxes(AddressOf f.Button6.PerformClick, DialogResult.Yes)
+        Assert.Equal("-20", Q("select yg from dw where dm='C02'"))
+        Assert.Equal("20,20", Col(f.DataGridView1, "df"))
+    End Sub
+
+    <Fact>
+    Public Sub OtherIncomeIsListedByClassWithATotal()
+        Sql("insert into dm(zl,mc) values(5,'租金'),(5,'利息')")
+        Dim f = Open(Of qtsz)(main.其他收入ToolStripMenuItem)
+        Boxes(Sub()
+                  For Each a In {"1:100", "2:30", "2:9.5"}
+                      f.Button1.PerformClick() : f.ComboBox1.SelectedIndex = Val(a) : f.TextBox5.Text = a.Substring(2) : f.Button5.PerformClick()
+                  Next
+              End Sub)
+        f.ListBox1.SelectedIndex = 1
+        Row(f, f.DataGridView1, 0, "DataGridView1_CellDoubleClick")
+        f.TextBox5.Text = "40"
+        Boxes(AddressOf f.Button5.PerformClick)
+        Assert.Equal("利息,利息, 合 计 ", Col(f.DataGridView1, "sfzl"))
+        Assert.Equal("40,9.5,49.5", Col(f.DataGridView1, "jg"))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningPayableSetsAndMovesTheSuppliersBalance()
+        Dim f = Open(Of wlz_qcjc)(main.期初应付款ToolStripMenuItem)
+        Boxes(Sub()
+                  f.TextBox1.Text = "供" : f.TextBox1.Focus() : f.TextBox2.Focus()
+                  f.Button8.PerformClick()
+                  f.TextBox2.Text = "500" : f.Button1.PerformClick()
+              End Sub)
+        Assert.Equal("500", Q("select yg from dw where dm='S01'"))
+        Row(f, f.DataGridView1, 0, "DataGridView1_CellDoubleClick")
+        f.TextBox2.Text = "300"
+        Boxes(AddressOf f.Button1.PerformClick)
+        Assert.Equal("300", Q("select yg from dw where dm='S01'"))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningFundsAreSavedFromTheGrid()
+        Dim f = Open(Of qczj)(main.期初资金余额ToolStripMenuItem)
+        f.DataGridView2.CurrentCell = f.DataGridView2("yg", 0)
+        f.DataGridView2.BeginEdit(True)
+        f.DataGridView2.EditingControl.Text = "1234.5"
+        Assert.Equal({"保存成功！"}, Boxes(AddressOf f.Button6.PerformClick))
+        Assert.Equal("1234.5", Q("select yg from wd where zl=0"))
+    End Sub
+
+    <Fact>
+    Public Sub StockByWarehouseAndTotalsByCategory()
+        Dim f = Open(Of seek_kc)(main.ToolStripMenuItem25)
+        Assert.EndsWith(",19", Col(f.DataGridView1, "kcsl"))
+        f.Button2.PerformClick() : f.ComboBox2.SelectedIndex = 2 : f.Button1.PerformClick()
+        Assert.Equal("二仓,", Col(f.DataGridView1, "ckmc"))
+        f.Button2.PerformClick() : f.Button6.PerformClick() : f.RadioButton3.Checked = True : f.Button3.PerformClick()
+        Assert.Equal("饮料,饼干,===  合 计  ===", Col(f.DataGridView1, "hm"))
+        Assert.Equal("10,30,40", Col(f.DataGridView1, "jg"))
+    End Sub
+
+    <Fact>
+    Public Sub PartnerMovementsOpenTheirSaleDocument()
+        Dim k As String = "K001" & _yyyy & _mm & "00001"
+        Sql("update dw set yg=70 where dm='C02'")
+        Sql("insert into jxc" & _yyyy & "(m,wd,ck,bh,cp,dw,sl1) values(" & _mm & ",1,1,'" & k & "','P1','C02',10)")
+        Sql("insert into wlz" & _yyyy & "(m,wd,bh,dw,jf,df,yg) values(" & _mm & ",1,'" & k & "','C02',100,30,70)")
+        Dim f = Open(Of seek_wlz)(main.应收款ToolStripMenuItem1)
+        Assert.Equal("C02,", Col(f.DataGridView1, "dm"))
+        Row(f, f.DataGridView1, 0, "DataGridView1_CellDoubleClick")
+        Assert.Equal(k & ",===合 计===", Col(f.DataGridView2, "bh"))
+        Row(f, f.DataGridView2, 0, "DataGridView2_CellDoubleClick")
+        Assert.Single(Application.OpenForms.OfType(Of show_dj)())
+    End Sub
+
+    <Fact>
+    Public Sub NewProductTakesTheCategorysNextCodeAndStockedOnesCannotBeDeleted()
+        Dim f = Open(Of dm_cp)(main.商品维护ToolStripMenuItem)
+        f.Button1.PerformClick()
+        Node(f, f.TreeView2.Nodes(0).Nodes(0), "TreeView2_NodeMouseClick")
+        f.TextBox2.Text = "饼二" : f.TextBox5.Text = "3.5" : f.TextBox14.Text = "北京"
+        Assert.Equal({"你新建的商品编码为0020042"}, Boxes(AddressOf f.Button5.PerformClick))
+        Assert.Equal("北京", Q("select ext2 from cp where dm='0020042'"))
+        Row(f, f.DataGridView1, 0, "DataGridView1_CellDoubleClick")
+        Assert.False(f.Button6.Visible)                                  ' P1 has stock
+        Row(f, f.DataGridView1, 2, "DataGridView1_CellDoubleClick")
+        Boxes(AddressOf f.Button6.PerformClick, DialogResult.Yes)
+        Assert.Equal("P1,P2", Col(f.DataGridView1, "dm"))
+    End Sub
+
+    <Fact>
+    Public Sub CategoryTreeAddsAndDeletesAnUnusedLeafAndRewritesItsFile()
+        Dim f = Open(Of dm_tree_edit)(main.商品分类ToolStripMenuItem)
+        Node(f, f.TreeView2.Nodes(0), "TreeView2_NodeMouseClick")
+        f.TextBox1.Text = "糖果"
+        f.Button1.PerformClick()
+        Assert.Contains("糖果", IO.File.ReadAllText("cpdm.xml"))
+        Node(f, f.TreeView1.Nodes(0).Nodes(0), "TreeView1_NodeMouseClick")
+        Assert.False(f.Button2.Visible)                                  ' 饼干 holds P1
+        Sql("update valdalor set ext1='x'")
+        Node(f, f.TreeView1.Nodes(0).Nodes(1), "TreeView1_NodeMouseClick")
+        Boxes(AddressOf f.Button2.PerformClick, DialogResult.Yes)
+        Assert.DoesNotContain("糖果", IO.File.ReadAllText("cpdm.xml"))
+        Assert.NotEqual("x", Q("select ext1 from valdalor"))             ' sign-in rebuilds the trees
+    End Sub
+
+    <Fact>
+    Public Sub PasswordChangeRefusesBadInputAndTheNewOneSignsIn()
+        Dim f = Open(Of sys_psd)(main.ToolStripMenuItem17)
+        Dim seen As New List(Of String)
+        For Each t In {"bad newpass99 newpass99", "admin123 newpass99 newpass98", "admin123 short short", "admin123 newpass99 newpass99"}
+            f.TextBox1.Text = t.Split(" ")(0) : f.TextBox2.Text = t.Split(" ")(1) : f.TextBox3.Text = t.Split(" ")(2)
+            seen.AddRange(Boxes(AddressOf f.Button1.PerformClick))
+        Next
+        Assert.Equal({"旧口令错误！", "错误，新口令两次输入没有一致！", "口令必须大于8位！", "口令更改成功！"}, seen)
+        SignIn()
+        Assert.Null(main)
+        SignIn("newpass99")
+        Assert.NotNull(main)
+    End Sub
+
+    <Fact>
+    Public Sub MonthCloseThenYearCloseCarriesBalancesAsMonthZero()
+        Sql("update valdalor set mm='11'")
+        SignIn()
+        Boxes(AddressOf Open(Of ini_next)(main.系统跨月ToolStripMenuItem).Button1.PerformClick)
+        Assert.Equal("12", Q("select mm from valdalor"))
+        Dim n As Integer = CInt(_yyyy) + 1
+        Sql("insert into wlz" & _yyyy & "(m,wd,dw,yg) values(0,1,'C02',50),(11,1,'C02',-20),(11,1,'S01',40),(11,1,'S01',-40)")
+        SignIn()
+        Boxes(AddressOf Open(Of ini_next)(main.系统跨月ToolStripMenuItem).Button1.PerformClick)
+        Assert.Equal(n & "01", Q("select yyyy||mm from valdalor"))
+        Assert.Equal({"C02", "30", "30"}, lstool.SQL_Select_Some_Records("select dw,jf,yg from wlz" & n, "0").Cast(Of String))
+        Assert.Equal("0", Q("select count(*) from jxc" & n))
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationShowsTheMachineCodeAndRefusesAWrongCode()
+        Dim ds As New DataSet
+        ds.ReadXml("valdalorrun.xml")
+        ds.Tables(0).Rows(0)("host") = lstool.Encrypt("www.seldalia.com", "&%!@?,:*")
+        ds.WriteXml("valdalorrun.xml")
+        SignIn()
+        Dim f = Open(Of sys_reg)(main.ToolStripMenuItem26)
+        Assert.Matches("^(\w{5}-){5}\w{5}$", f.TextBox7.Text)
+        f.MaskedTextBox1.Text = "AAAAA-AAAAA-AAAAA-AAAAA-AAAAA-AAAAA"
+        Assert.Equal({"注册码错误"}, Boxes(AddressOf f.Button5.PerformClick))
+        Assert.Equal("", Q("select reg from valdalor"))
+    End Sub
+End Class
