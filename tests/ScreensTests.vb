@@ -120,6 +120,9 @@ Public Class ScreensTests
         Boxes(AddressOf f.Button5.PerformClick)
         Assert.Equal("利息,利息, 合 计 ", Col(f.DataGridView1, "sfzl"))
         Assert.Equal("40,9.5,49.5", Col(f.DataGridView1, "jg"))
+        Row(f, f.DataGridView1, 1, "DataGridView1_CellDoubleClick")
+        Boxes(AddressOf f.Button6.PerformClick, DialogResult.Yes)
+        Assert.Equal("40,40", Col(f.DataGridView1, "jg"))
     End Sub
 
     <Fact>

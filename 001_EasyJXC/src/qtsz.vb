@@ -187,6 +187,16 @@ Public Class qtsz
         mkempty()
     End Sub
 
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        ' Enabled only while an entry opened from the list is shown; deletes that entry.
+        If MsgBox("确信要删除本条数据吗?", MsgBoxStyle.YesNo, "警告") = MsgBoxResult.Yes Then
+            lstool.SQL_Update("delete from szz" + _yyyy + " where id=@p0", "0", {myid})
+            Panel1.Visible = False
+            showmx()
+            mkempty()
+        End If
+    End Sub
+
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         zlmc = ""
         showmx()
