@@ -8,42 +8,11 @@ Public Class BaseDataTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            f.Dispose()
-        Next
+        CloseAll()
     End Sub
-
-    ' Runs act, closing each message box it shows.
-    Private Shared Sub NoBoxes(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
-                                   f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
-    ' A fresh start: signs in through login and gives the main window (Nothing when refused).
-    Private Function SignIn(Optional ByVal un As String = "admin", Optional ByVal pwd As String = "admin123") As EasyJXC.EasyJXC
-        Dispose()
-        Dim f As New login
-        NoBoxes(Sub()
-                    f.Show()
-                    f.TextBox1.Text = un
-                    f.TextBox2.Text = pwd
-                    f.Button1.PerformClick()
-                End Sub)
-        Return Application.OpenForms.OfType(Of EasyJXC.EasyJXC)().FirstOrDefault()
-    End Function
 
     Private Shared Function Open(Of T As Form)(ByVal main As EasyJXC.EasyJXC, ByVal item As ToolStripMenuItem) As T
-        NoBoxes(AddressOf item.PerformClick)
+        Boxes(AddressOf item.PerformClick)
         Return main.MdiChildren.OfType(Of T)().Last()
     End Function
 

@@ -22,45 +22,9 @@ Public Class OnlineTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            f.Dispose()
-        Next
+        CloseAll()
         IO.Directory.SetCurrentDirectory(start)
     End Sub
-
-    ' Runs act, closing each message box it shows; the texts of the boxes, in order.
-    Private Shared Function Boxes(ByVal act As Action) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       seen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
-    ' Signs in as the program does (login, then its OK button) and gives the main window.
-    Private Shared Function SignIn(Optional ByVal boxes As List(Of String) = Nothing) As EasyJXC.EasyJXC
-        Dim f As New login
-        Dim seen As List(Of String) = OnlineTests.Boxes(Sub()
-                                                            f.Show()
-                                                            f.TextBox1.Text = "admin"
-                                                            f.TextBox2.Text = "admin123"
-                                                            f.Button1.PerformClick()
-                                                        End Sub)
-        If boxes IsNot Nothing Then boxes.AddRange(seen)
-        Return Application.OpenForms.OfType(Of EasyJXC.EasyJXC)().Last()
-    End Function
 
     Private Sub SetMember(ByVal main As EasyJXC.EasyJXC, ByVal id As String, ByVal un As String, ByVal pwd As String)
         main.会员设置ToolStripMenuItem.PerformClick()
@@ -130,7 +94,7 @@ Public Class OnlineTests
         main.Dispose()
 
         Dim seen As New List(Of String)
-        SignIn(seen)
+        SignIn(seen:=seen)
         Assert.Equal({uid, "shop", "pass word"}, _hy)
         Assert.Equal({"www.syvevo.com网上会员不存在，或会员密码出错！"}, seen)
         Assert.False(_reged)
@@ -148,7 +112,7 @@ Public Class OnlineTests
         lstool.SQL_Update("update valdalor set reg=@p0", "0", {"ABCDE"})
 
         Dim seen As New List(Of String)
-        SignIn(seen)
+        SignIn(seen:=seen)
         Assert.True(_seldalia)
         Assert.Equal("", lstool.SQL_Select_One_Values("select reg from valdalor", "0"))
         Assert.False(_reged)

@@ -11,13 +11,11 @@ Public Class ScreensTests
         Sql("insert into cp(dm,mc,fl) values('P1','饼一',2),('P2','水一',3)")
         Sql("insert into cp_my(ck,cpdm,kcsl,kcjg) values(1,'P1',10,20),(2,'P1',5,10),(1,'P2',4,10)")
         Sql("update cp_ext set mc='产地' where dm='ext2'")
-        SignIn()
+        main = SignIn()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            f.Dispose()
-        Next
+        CloseAll()
     End Sub
 
     Private Shared Sub Sql(ByVal s As String)
@@ -27,36 +25,6 @@ Public Class ScreensTests
     Private Shared Function Q(ByVal s As String) As String
         Return lstool.SQL_Select_One_Values(s, "0")
     End Function
-
-    ' Runs act, answering each message box it shows; the texts of the boxes.
-    Private Shared Function Boxes(ByVal act As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
-        Dim seen As New List(Of String), t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
-                                   seen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                                   f.DialogResult = answer
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
-    Private Sub SignIn(Optional ByVal pwd As String = "admin123")
-        Dispose()
-        Dim f As New login
-        Boxes(Sub()
-                  f.Show()
-                  f.TextBox1.Text = "admin"
-                  f.TextBox2.Text = pwd
-                  f.Button1.PerformClick()
-              End Sub)
-        main = Application.OpenForms.OfType(Of EasyJXC.EasyJXC)().FirstOrDefault()
-    End Sub
 
     Private Function Open(Of T As Form)(ByVal item As ToolStripMenuItem) As T
         Boxes(AddressOf item.PerformClick)
@@ -215,21 +183,21 @@ Public Class ScreensTests
             seen.AddRange(Boxes(AddressOf f.Button1.PerformClick))
         Next
         Assert.Equal({"旧口令错误！", "错误，新口令两次输入没有一致！", "口令必须大于8位！", "口令更改成功！"}, seen)
-        SignIn()
+        main = SignIn()
         Assert.Null(main)
-        SignIn("newpass99")
+        main = SignIn(pwd:="newpass99")
         Assert.NotNull(main)
     End Sub
 
     <Fact>
     Public Sub MonthCloseThenYearCloseCarriesBalancesAsMonthZero()
         Sql("update valdalor set mm='11'")
-        SignIn()
+        main = SignIn()
         Boxes(AddressOf Open(Of ini_next)(main.系统跨月ToolStripMenuItem).Button1.PerformClick)
         Assert.Equal("12", Q("select mm from valdalor"))
         Dim n As Integer = CInt(_yyyy) + 1
         Sql("insert into wlz" & _yyyy & "(m,wd,dw,yg) values(0,1,'C02',50),(11,1,'C02',-20),(11,1,'S01',40),(11,1,'S01',-40)")
-        SignIn()
+        main = SignIn()
         Boxes(AddressOf Open(Of ini_next)(main.系统跨月ToolStripMenuItem).Button1.PerformClick)
         Assert.Equal(n & "01", Q("select yyyy||mm from valdalor"))
         Assert.Equal({"C02", "30", "30"}, lstool.SQL_Select_Some_Records("select dw,jf,yg from wlz" & n, "0").Cast(Of String))
@@ -242,7 +210,7 @@ Public Class ScreensTests
         ds.ReadXml("valdalorrun.xml")
         ds.Tables(0).Rows(0)("host") = lstool.Encrypt("www.seldalia.com", "&%!@?,:*")
         ds.WriteXml("valdalorrun.xml")
-        SignIn()
+        main = SignIn()
         Dim f = Open(Of sys_reg)(main.ToolStripMenuItem26)
         Assert.Matches("^(\w{5}-){5}\w{5}$", f.TextBox7.Text)
         f.MaskedTextBox1.Text = "AAAAA-AAAAA-AAAAA-AAAAA-AAAAA-AAAAA"

@@ -18,4 +18,43 @@ Public Module TestEnv
         Directory.SetCurrentDirectory(d)
         Return d
     End Function
+
+    ' Closes every window the tests opened.
+    Public Sub CloseAll()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            f.Dispose()
+        Next
+    End Sub
+
+    ' Runs act, answering each message box it shows; the texts of the boxes, in order.
+    Public Function Boxes(ByVal act As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim seen As New List(Of String), t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
+                                   seen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                   f.DialogResult = answer
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ' A fresh start signed in through login as a person does: the main window, Nothing when refused.
+    Public Function SignIn(Optional ByVal un As String = "admin", Optional ByVal pwd As String = "admin123", Optional ByVal seen As List(Of String) = Nothing) As EasyJXC.EasyJXC
+        CloseAll()
+        Dim f As New login
+        Dim texts As List(Of String) = Boxes(Sub()
+                                                 f.Show()
+                                                 f.TextBox1.Text = un
+                                                 f.TextBox2.Text = pwd
+                                                 f.Button1.PerformClick()
+                                             End Sub)
+        If seen IsNot Nothing Then seen.AddRange(texts)
+        Return Application.OpenForms.OfType(Of EasyJXC.EasyJXC)().FirstOrDefault()
+    End Function
 End Module
