@@ -14,14 +14,7 @@ Public Class SpInTests
                        "dw(dm,dwmc,zl) values('S1','Supplier',1)", "dw(dm,dwmc,zl) values('C1','Customer',0)"}
             lstool.SQL_Update("insert into " & s, "0")
         Next
-        Dim f As New login
-        Boxed(Sub()
-                  f.Show()
-                  f.TextBox1.Text = "admin"
-                  f.TextBox2.Text = "admin123"
-                  f.Button1.PerformClick()
-              End Sub)
-        main = Application.OpenForms.OfType(Of EasyJXC.EasyJXC)().Last()
+        main = SignIn()
     End Sub
 
     Private Sub Failed(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
@@ -30,25 +23,12 @@ Public Class SpInTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         RemoveHandler Application.ThreadException, AddressOf Failed
-        Boxed(Sub() Array.ForEach(Application.OpenForms.Cast(Of Form)().ToArray(), Sub(f) f.Dispose()))
+        Boxed(AddressOf CloseAll)
     End Sub
 
-    ' Runs act; message boxes are kept in seen and answered Yes (a question) or OK.
+    ' Runs act; its message boxes are kept in seen, a question answered Yes.
     Private Sub Boxed(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each b In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Tag Is Nothing).ToArray()
-                                   b.Tag = 1
-                                   seen.Add(b.GetType().GetField("msgbox_text", NP).GetValue(b))
-                                   b.DialogResult = If(CInt(b.GetType().GetField("msgbox_buttons", NP).GetValue(b)) = MessageBoxButtons.YesNo, DialogResult.Yes, DialogResult.OK)
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
+        seen.AddRange(Boxes(act, DialogResult.Yes))
     End Sub
 
     Private Sub Raise(ByVal c As Control, ByVal ev As String, Optional ByVal e As EventArgs = Nothing)
