@@ -124,14 +124,16 @@ Public Class SpInTests
     End Sub
 
     <Fact>
-    Public Sub PosSaleIsPaidInCashWithChange()
+    Public Sub PosSaleIsPaidInCashWithChangeAndPrintsTheReceipt()
         Save(main.采购入库ToolStripMenuItem, "S1", "P1", 10, 5, 50)
         Dim m = Doc(main.POS销售ToolStripMenuItem)
         m.TextBox7.Text = "P1" : Raise(m.TextBox7, "Validating")            ' a known code is a line at once
         Key(m, Keys.F5)
         m.TextBox5.Text = "50" : Raise(m.TextBox5, "Validating")
         Assert.Equal("30", m.TextBox15.Text)
+        _dq1 = True                                                          ' defset flag 2: print the receipt
         m.Button15.PerformClick()
+        Assert.Contains("收现：50元，      找零：30元", m.TextBoxpnt.Text)
         Assert.Equal({"9", "20", "0"}, {Stock("P1"), N("df from wlz where bh like 'M%'"), N("yg from wlz where bh like 'M%'")})
     End Sub
 
