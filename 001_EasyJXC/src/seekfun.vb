@@ -14,13 +14,6 @@ Module seekfun
         Return "@p" & (p.Count - 1)
     End Function
 
-    ' The first value of a parameterised query, "" when there is none.
-    Friend Function seekone(ByVal sql As String, ByVal ParamArray p() As Object) As String
-        Dim t As DataTable = seekdt(sql, p)
-        If t.Rows.Count = 0 Then Return ""
-        Return t.Rows(0)(0) & ""
-    End Function
-
     ' A value as a number, 0 for DBNull.
     Friend Function nz(ByVal v As Object) As Double
         Return IIf(IsDBNull(v), 0, v)

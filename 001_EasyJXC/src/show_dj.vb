@@ -30,9 +30,9 @@ Public Class show_dj
         Me.Text = mc
         If h.Rows.Count > 0 Then
             Dim r As DataRow = h.Rows(0)
-            Label2.Text = "日期：" & r("rq") & "    门店：" & seekone("select mc from wd where zl=0 and dm=@p0", r("wd")) & _
-                "    仓库：" & seekone("select mc from wd where zl=1 and dm=@p0", r("ck")) & vbCrLf & _
-                "单位：" & r("dw") & " " & seekone("select dwmc from dw where dm=@p0", r("dw") & "") & "    源单号：" & r("ydj") & _
+            Label2.Text = "日期：" & r("rq") & "    门店：" & lstool.SQL_Select_One_Values("select mc from wd where zl=0 and dm=@p0", "0", True, {r("wd")}) & _
+                "    仓库：" & lstool.SQL_Select_One_Values("select mc from wd where zl=1 and dm=@p0", "0", True, {r("ck")}) & vbCrLf & _
+                "单位：" & r("dw") & " " & lstool.SQL_Select_One_Values("select dwmc from dw where dm=@p0", "0", True, {r("dw") & ""}) & "    源单号：" & r("ydj") & _
                 IIf(nz(r("jh")) <> 0, "    （计划）", "") & vbCrLf & _
                 "经办：" & r("ry1") & "    验收：" & r("ry2") & "    记帐：" & r("ry3")
         Else
