@@ -1,5 +1,5 @@
 ' Stand-in for the maker's helper library LS_CS (see LSFun.vb): printing and export of a
-' DataSet. out2xls writes a workbook file in the Excel stand-in's format (UTF-8, tab-separated,
+' DataSet. out2xls writes a workbook file through the Excel stand-in (UTF-8, tab-separated,
 ' a line a row); DataSet_Pnt lays the DataSet out on such a sheet and prints it through the
 ' Excel stand-in (stubs/Excel), which prints 10 pt text on rows 14.25 pt high: the FontSize and
 ' RowHeight that every caller passes.
@@ -32,18 +32,13 @@ Partial Public Class LSFun
         For Each r As DataRow In t.Rows
             lines.Add(idx.Select(Function(c) CStr(If(IsDBNull(r(c)), "", r(c)))).ToArray())
         Next
-        Dim fn As String = IO.Path.Combine(IO.Path.GetTempPath(), "ls_pnt.xls")
-        WriteSheet(fn, lines)
-        Dim app As New Microsoft.Office.Interop.Excel.ApplicationClass()
-        app.DisplayAlerts = False
-        Dim wb = app.Workbooks.Open(fn)
+        Dim wb = Sheet(IO.Path.Combine(IO.Path.GetTempPath(), "ls_pnt.xls"), lines)
         Dim ws = wb.Worksheets.Item(1)
         For i As Integer = 0 To Math.Min(widths.Length, idx.Count) - 1
             If IsNumeric(widths(i)) Then ws.Columns(i + 1).ColumnWidth = CDbl(widths(i))
         Next
         If preview Then ws.PrintPreview() Else ws.PrintOut()
         wb.Close()
-        app.Quit()
     End Sub
 
     ' Writes table tb of ds to folder & fileName (headed by the column names when header) and
@@ -58,12 +53,20 @@ Partial Public Class LSFun
         For Each r As DataRow In t.Rows
             lines.Add(r.ItemArray.Select(Function(v) CStr(If(IsDBNull(v), "", v))).ToArray())
         Next
-        WriteSheet(fn, lines)
+        Sheet(fn, lines).Save()
         Return fn
     End Function
 
-    Private Shared Sub WriteSheet(ByVal fn As String, ByVal lines As List(Of String()))
-        File.WriteAllLines(fn, lines.Select(Function(l) String.Join(ControlChars.Tab,
-            l.Select(Function(v) v.Replace(ControlChars.Tab, " ").Replace(vbCr, " ").Replace(vbLf, " ")))))
-    End Sub
+    ' A new workbook of the Excel stand-in at fn whose first sheet holds lines, a row each.
+    Private Shared Function Sheet(ByVal fn As String, ByVal lines As List(Of String())) As Microsoft.Office.Interop.Excel.Workbook
+        File.WriteAllText(fn, "")
+        Dim wb = New Microsoft.Office.Interop.Excel.ApplicationClass().Workbooks.Open(fn)
+        Dim ws = wb.Worksheets.Item(1)
+        For r = 0 To lines.Count - 1
+            For c = 0 To lines(r).Length - 1
+                ws.Cells(r + 1, c + 1).Value = lines(r)(c)
+            Next
+        Next
+        Return wb
+    End Function
 End Class
