@@ -4,7 +4,7 @@ Public Class LSCSTests
     Private ReadOnly y As String
 
     Public Sub New()
-        Directory.SetCurrentDirectory(Path.GetDirectoryName(New Uri(GetType(LSCSTests).Assembly.CodeBase).LocalPath))
+        TestEnv.Fresh()
         y = lstool.SQL_Select_One_Values("select yyyy from valdalor", "0", True)
     End Sub
 

@@ -3,27 +3,17 @@
 Public Class OnlineTests
     Implements IDisposable
 
-    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "online" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly start As String = IO.Directory.GetCurrentDirectory()
     ' A member id of its own, so what this run publishes is apart from any other run's.
     Private ReadOnly uid As String = CStr(DateTime.Now.Ticks Mod 100000000)
 
-    ' Each test works on a database of its own: the config files and schema in a fresh working
-    ' folder, which also holds c:\temp (c:/temp under MONO_IOMAP).
+    ' Each test works on a database of its own (TestEnv.Fresh).
     Public Sub New()
         WebStub.Start()
-        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "db"))
-        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "c:/temp"))
-        Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
-        For Each f As String In {"valdalorrun.xml", "valdalorcfgs.xml", "db/schema.sql"}
-            IO.File.Copy(IO.Path.Combine(bin, f), IO.Path.Combine(dir, f))
-        Next
-        IO.Directory.SetCurrentDirectory(dir)
+        TestEnv.Fresh()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CloseAll()
-        IO.Directory.SetCurrentDirectory(start)
     End Sub
 
     Private Sub SetMember(ByVal main As EasyJXC.EasyJXC, ByVal id As String, ByVal un As String, ByVal pwd As String)
