@@ -10,11 +10,7 @@ Public Class dm_wd
     End Sub
 
     Private Sub dm_wd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Enter moves focus to the next control.
-        If e.KeyChar = vbCr Then
-            e.Handled = True
-            SendKeys.Send("{TAB}")
-        End If
+        lstool.PC_Enter2Tab(e)                                  ' Enter moves focus to the next control.
     End Sub
 
     Sub mkempty()

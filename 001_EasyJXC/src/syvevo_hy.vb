@@ -4,10 +4,7 @@
 Public Class syvevo_hy
 
     Private Sub syvevo_hy_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = ChrW(Keys.Enter) Then
-            e.Handled = True '禁止产生击键声音
-            SendKeys.Send("{TAB}")
-        End If
+        lstool.PC_Enter2Tab(e)                                  ' Enter moves focus to the next control.
     End Sub
 
     Private Sub syvevo_hy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

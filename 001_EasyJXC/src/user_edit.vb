@@ -3,11 +3,7 @@ Public Class user_edit
     Dim myds As New DataSet
 
     Private Sub user_edit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Enter moves focus to the next control.
-        If e.KeyChar = vbCr Then
-            e.Handled = True
-            SendKeys.Send("{TAB}")
-        End If
+        lstool.PC_Enter2Tab(e)                                  ' Enter moves focus to the next control.
     End Sub
 
     Sub mkempty()
