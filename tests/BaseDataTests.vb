@@ -11,11 +11,6 @@ Public Class BaseDataTests
         CloseAll()
     End Sub
 
-    Private Shared Function Open(Of T As Form)(ByVal main As EasyJXC.EasyJXC, ByVal item As ToolStripMenuItem) As T
-        Boxes(AddressOf item.PerformClick)
-        Return main.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     Private Shared Function Items(ByVal cb As ComboBox) As List(Of String)
         Return cb.Items.Cast(Of Object)().Select(Function(o) cb.GetItemText(o)).ToList()
     End Function

@@ -26,11 +26,6 @@ Public Class ScreensTests
         Return lstool.SQL_Select_One_Values(s, "0")
     End Function
 
-    Private Function Open(Of T As Form)(ByVal item As ToolStripMenuItem) As T
-        Boxes(AddressOf item.PerformClick)
-        Return main.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     ' The screen's own handler of a (double) click on grid row r or on tree node n.
     Private Shared Sub Fire(ByVal f As Form, ByVal handler As String, ByVal e As EventArgs)
         f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, e})
@@ -51,7 +46,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub ReceiptMovesTheCustomersBalanceAndAnEditKeepsItsNote()
-        Dim f = Open(Of hk_sz)(main.收销售货款ToolStripMenuItem)
+        Dim f = Open(Of hk_sz)(main, main.收销售货款ToolStripMenuItem)
         Boxes(Sub()
                   f.Button1.PerformClick()
                   f.TextBox2.Text = "二" : f.TextBox2.Focus() : f.TextBox5.Focus()
@@ -76,7 +71,7 @@ Public Class ScreensTests
     <Fact>
     Public Sub OtherIncomeIsListedByClassWithATotal()
         Sql("insert into dm(zl,mc) values(5,'租金'),(5,'利息')")
-        Dim f = Open(Of qtsz)(main.其他收入ToolStripMenuItem)
+        Dim f = Open(Of qtsz)(main, main.其他收入ToolStripMenuItem)
         Boxes(Sub()
                   For Each a In {"1:100", "2:30", "2:9.5"}
                       f.Button1.PerformClick() : f.ComboBox1.SelectedIndex = Val(a) : f.TextBox5.Text = a.Substring(2) : f.Button5.PerformClick()
@@ -95,7 +90,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub OpeningPayableSetsAndMovesTheSuppliersBalance()
-        Dim f = Open(Of wlz_qcjc)(main.期初应付款ToolStripMenuItem)
+        Dim f = Open(Of wlz_qcjc)(main, main.期初应付款ToolStripMenuItem)
         Boxes(Sub()
                   f.TextBox1.Text = "供" : f.TextBox1.Focus() : f.TextBox2.Focus()
                   f.Button8.PerformClick()
@@ -110,7 +105,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub OpeningFundsAreSavedFromTheGrid()
-        Dim f = Open(Of qczj)(main.期初资金余额ToolStripMenuItem)
+        Dim f = Open(Of qczj)(main, main.期初资金余额ToolStripMenuItem)
         f.DataGridView2.CurrentCell = f.DataGridView2("yg", 0)
         f.DataGridView2.BeginEdit(True)
         f.DataGridView2.EditingControl.Text = "1234.5"
@@ -120,7 +115,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub StockByWarehouseAndTotalsByCategory()
-        Dim f = Open(Of seek_kc)(main.ToolStripMenuItem25)
+        Dim f = Open(Of seek_kc)(main, main.ToolStripMenuItem25)
         Assert.EndsWith(",19", Col(f.DataGridView1, "kcsl"))
         f.Button2.PerformClick() : f.ComboBox2.SelectedIndex = 2 : f.Button1.PerformClick()
         Assert.Equal("二仓,", Col(f.DataGridView1, "ckmc"))
@@ -135,7 +130,7 @@ Public Class ScreensTests
         Sql("update dw set yg=70 where dm='C02'")
         Sql("insert into jxc" & _yyyy & "(m,wd,ck,bh,cp,dw,sl1) values(" & _mm & ",1,1,'" & k & "','P1','C02',10)")
         Sql("insert into wlz" & _yyyy & "(m,wd,bh,dw,jf,df,yg) values(" & _mm & ",1,'" & k & "','C02',100,30,70)")
-        Dim f = Open(Of seek_wlz)(main.应收款ToolStripMenuItem1)
+        Dim f = Open(Of seek_wlz)(main, main.应收款ToolStripMenuItem1)
         Assert.Equal("C02,", Col(f.DataGridView1, "dm"))
         Row(f, f.DataGridView1, 0, "DataGridView1_CellDoubleClick")
         Assert.Equal(k & ",===合 计===", Col(f.DataGridView2, "bh"))
@@ -145,7 +140,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub NewProductTakesTheCategorysNextCodeAndStockedOnesCannotBeDeleted()
-        Dim f = Open(Of dm_cp)(main.商品维护ToolStripMenuItem)
+        Dim f = Open(Of dm_cp)(main, main.商品维护ToolStripMenuItem)
         f.Button1.PerformClick()
         Node(f, f.TreeView2.Nodes(0).Nodes(0), "TreeView2_NodeMouseClick")
         f.TextBox2.Text = "饼二" : f.TextBox5.Text = "3.5" : f.TextBox14.Text = "北京"
@@ -160,7 +155,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub CategoryTreeAddsAndDeletesAnUnusedLeafAndRewritesItsFile()
-        Dim f = Open(Of dm_tree_edit)(main.商品分类ToolStripMenuItem)
+        Dim f = Open(Of dm_tree_edit)(main, main.商品分类ToolStripMenuItem)
         Node(f, f.TreeView2.Nodes(0), "TreeView2_NodeMouseClick")
         f.TextBox1.Text = "糖果"
         f.Button1.PerformClick()
@@ -176,7 +171,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub PasswordChangeRefusesBadInputAndTheNewOneSignsIn()
-        Dim f = Open(Of sys_psd)(main.ToolStripMenuItem17)
+        Dim f = Open(Of sys_psd)(main, main.ToolStripMenuItem17)
         Dim seen As New List(Of String)
         For Each t In {"bad newpass99 newpass99", "admin123 newpass99 newpass98", "admin123 short short", "admin123 newpass99 newpass99"}
             f.TextBox1.Text = t.Split(" ")(0) : f.TextBox2.Text = t.Split(" ")(1) : f.TextBox3.Text = t.Split(" ")(2)
@@ -193,12 +188,12 @@ Public Class ScreensTests
     Public Sub MonthCloseThenYearCloseCarriesBalancesAsMonthZero()
         Sql("update valdalor set mm='11'")
         main = SignIn()
-        Boxes(AddressOf Open(Of ini_next)(main.系统跨月ToolStripMenuItem).Button1.PerformClick)
+        Boxes(AddressOf Open(Of ini_next)(main, main.系统跨月ToolStripMenuItem).Button1.PerformClick)
         Assert.Equal("12", Q("select mm from valdalor"))
         Dim n As Integer = CInt(_yyyy) + 1
         Sql("insert into wlz" & _yyyy & "(m,wd,dw,yg) values(0,1,'C02',50),(11,1,'C02',-20),(11,1,'S01',40),(11,1,'S01',-40)")
         main = SignIn()
-        Boxes(AddressOf Open(Of ini_next)(main.系统跨月ToolStripMenuItem).Button1.PerformClick)
+        Boxes(AddressOf Open(Of ini_next)(main, main.系统跨月ToolStripMenuItem).Button1.PerformClick)
         Assert.Equal(n & "01", Q("select yyyy||mm from valdalor"))
         Assert.Equal({"C02", "30", "30"}, lstool.SQL_Select_Some_Records("select dw,jf,yg from wlz" & n, "0").Cast(Of String))
         Assert.Equal("0", Q("select count(*) from jxc" & n))
@@ -211,7 +206,7 @@ Public Class ScreensTests
         ds.Tables(0).Rows(0)("host") = lstool.Encrypt("www.seldalia.com", "&%!@?,:*")
         ds.WriteXml("valdalorrun.xml")
         main = SignIn()
-        Dim f = Open(Of sys_reg)(main.ToolStripMenuItem26)
+        Dim f = Open(Of sys_reg)(main, main.ToolStripMenuItem26)
         Assert.Matches("^(\w{5}-){5}\w{5}$", f.TextBox7.Text)
         f.MaskedTextBox1.Text = "AAAAA-AAAAA-AAAAA-AAAAA-AAAAA-AAAAA"
         Assert.Equal({"注册码错误"}, Boxes(AddressOf f.Button5.PerformClick))

@@ -44,6 +44,12 @@ Public Module TestEnv
         Return seen
     End Function
 
+    ' Opens the screen of a menu item of the main window (answering its message boxes).
+    Public Function Open(Of T As Form)(ByVal main As EasyJXC.EasyJXC, ByVal item As ToolStripMenuItem) As T
+        Boxes(AddressOf item.PerformClick)
+        Return main.MdiChildren.OfType(Of T)().Last()
+    End Function
+
     ' A fresh start signed in through login as a person does: the main window, Nothing when refused.
     Public Function SignIn(Optional ByVal un As String = "admin", Optional ByVal pwd As String = "admin123", Optional ByVal seen As List(Of String) = Nothing) As EasyJXC.EasyJXC
         CloseAll()
