@@ -156,6 +156,17 @@ Public Class SpInTests
     End Sub
 
     <Fact>
+    Public Sub AnOutLineMadeNegativeByTheQuestionTakesANegativeAmount()
+        Save(main.商品期初结存ToolStripMenuItem, "", "P2", 10, 2.5)
+        Dim c = Doc(main.调出ToolStripMenuItem)
+        c.TextBox7.Text = "P2" : Raise(c.TextBox7, "Validating")             ' the price is filled in
+        c.TextBox8.Text = 1 : Raise(c.TextBox8, "Validating")                ' Yes: made -1
+        Boxed(AddressOf c.Button14.PerformClick)
+        Key(c, Keys.F5)
+        Assert.Equal({"9", "22.5", "-2.5"}, {Stock("P2"), Stock("P2", "kcjg"), N("jg0 from jxc where bh like 'C%'")})
+    End Sub
+
+    <Fact>
     Public Sub StocktakeBorrowingAndBundlesMoveStockAndABundleMustNetToZero()
         For Each kind In {main.商品期初结存ToolStripMenuItem, main.盘点ToolStripMenuItem, main.借入ToolStripMenuItem, main.借出ToolStripMenuItem}
             Save(kind, "S1", "P2", If(kind Is main.借出ToolStripMenuItem, -1, 10), 2)

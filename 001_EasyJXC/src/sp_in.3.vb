@@ -273,6 +273,7 @@ Partial Public Class sp_in
                 If (zl = "B" Or zl = "C" Or zl = "L" Or zl = "I") And myz > 0 Then
                     If MsgBox("对于退货、调拨出库、借出业务，除非是冲销单据，否则数量和金额应该输入负数？" & vbCrLf & "你需要系统帮你改成负数吗？", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
                         TextBox8.Text = -myz
+                        TextBox10.Text = Math.Round(TextBox8.Text * TextBox9.Text, 2)
                     End If
                 End If
 

@@ -300,6 +300,7 @@ Partial Class sp_in
         'Labeldw
         Me.Labeldw.AutoSize = True
         Me.Labeldw.BackColor = System.Drawing.Color.White
+        Me.Labeldw.MinimumSize = New System.Drawing.Size(1, 12)
         Me.Labeldw.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Labeldw.Location = New System.Drawing.Point(174, 70)
         Me.Labeldw.Name = "Labeldw"
@@ -337,6 +338,7 @@ Partial Class sp_in
         'Labeljldw
         Me.Labeljldw.AutoSize = True
         Me.Labeljldw.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.Labeljldw.MinimumSize = New System.Drawing.Size(1, 12)
         Me.Labeljldw.Location = New System.Drawing.Point(315, 492)
         Me.Labeljldw.Name = "Labeljldw"
         Me.Labeljldw.Size = New System.Drawing.Size(59, 12)
@@ -403,7 +405,7 @@ Partial Class sp_in
         Me.Panelcp.Controls.Add(Me.TreeView1)
         Me.Panelcp.Location = New System.Drawing.Point(28, 487)
         Me.Panelcp.Name = "Panelcp"
-        Me.Panelcp.Size = New System.Drawing.Size(48, 30)
+        Me.Panelcp.Size = New System.Drawing.Size(915, 336)
         Me.Panelcp.TabIndex = 126
         Me.Panelcp.Visible = False
         'LsDataGridView1
@@ -974,7 +976,7 @@ Partial Class sp_in
         Me.Paneldw.Controls.Add(Me.TreeViewdw)
         Me.Paneldw.Location = New System.Drawing.Point(16, 67)
         Me.Paneldw.Name = "Paneldw"
-        Me.Paneldw.Size = New System.Drawing.Size(60, 25)
+        Me.Paneldw.Size = New System.Drawing.Size(773, 330)
         Me.Paneldw.TabIndex = 147
         Me.Paneldw.Visible = False
         'LsDataGridViewdw
@@ -1020,7 +1022,7 @@ Partial Class sp_in
         Me.Panel9.Controls.Add(Me.LsDataGridView3)
         Me.Panel9.Location = New System.Drawing.Point(321, 95)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(39, 30)
+        Me.Panel9.Size = New System.Drawing.Size(801, 340)
         Me.Panel9.TabIndex = 148
         Me.Panel9.Visible = False
         'Panel10
@@ -1077,7 +1079,7 @@ Partial Class sp_in
         Me.Panelinfo.Controls.Add(Me.Panel12)
         Me.Panelinfo.Location = New System.Drawing.Point(276, 47)
         Me.Panelinfo.Name = "Panelinfo"
-        Me.Panelinfo.Size = New System.Drawing.Size(67, 40)
+        Me.Panelinfo.Size = New System.Drawing.Size(811, 342)
         Me.Panelinfo.TabIndex = 146
         Me.Panelinfo.Visible = False
         'GroupBox3

@@ -496,11 +496,9 @@ Partial Public Class sp_in
 
 
         Me.Paneldw.Location = New Point(97, 90)
-        Me.Paneldw.Size = New Size(773, 330)
         Me.Paneldw.BringToFront()
 
         Me.Panelcp.Location = New Point(27, 156)
-        Me.Panelcp.Size = New Size(915, 336)
         Me.Panelcp.BringToFront()
 
         Me.Panel4.Location = New Point(348, 268)
@@ -516,11 +514,9 @@ Partial Public Class sp_in
         Me.Panel3.BringToFront()
 
         Me.Panel9.Location = New Point(94, 110)
-        Me.Panel9.Size = New Size(801, 340)
         Me.Panel9.BringToFront()
 
         Me.Panelinfo.Location = New Point(84, 129)
-        Me.Panelinfo.Size = New Size(811, 342)
         ' Each BringToFront lifts its panel above those before it, so where these overlays
         ' overlap, Panelinfo ends on top and Paneldw lowest.
         Me.Panelinfo.BringToFront()
