@@ -321,7 +321,7 @@ Public Class syvevo_fp
             Dim xmm As String
             xmm = Application.StartupPath & "\thumb\" & iid(i, 0)
             ' A thumbnail missing from the local thumb folder is skipped without any message.
-            If IO.File.Exists(xmm) Then My.Computer.Network.UploadFile(xmm, "http://jxcimg.syvevo.example/uploadfiles.aspx")
+            If IO.File.Exists(xmm) Then My.Computer.Network.UploadFile(xmm, "http://jxcimg.syvevo.example/uploadfiles.aspx") : j = j + 1
         Next
         jg = jg + j
     End Sub
