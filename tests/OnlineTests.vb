@@ -1,4 +1,4 @@
-' Online jobs: publishing (syvevo_fp), member settings (syvevo_hy) and the licence refusals. They
+' Online jobs: publishing (syvevo_cp → syvevo_fp), member settings (syvevo_hy) and the licence refusals. They
 ' need the web stand-in (stubs/web), which WebStub starts on the port that http_proxy names.
 Public Class OnlineTests
     Implements IDisposable
@@ -25,45 +25,69 @@ Public Class OnlineTests
         hy.Button1.PerformClick()
     End Sub
 
-    ' Opens 发布管理 (toolbar button 6) and gives the screen, its task count shown.
-    Private Shared Function OpenPublish(ByVal main As EasyJXC.EasyJXC) As syvevo_fp
+    ' Opens 发布管理 (toolbar button 6), the product list.
+    Private Shared Function OpenPublish(ByVal main As EasyJXC.EasyJXC) As syvevo_cp
         main.ToolStripButton6.PerformClick()
-        Return main.MdiChildren.OfType(Of syvevo_fp)().Last()
+        Return main.MdiChildren.OfType(Of syvevo_cp)().Last()
+    End Function
+
+    ' Edits a product's row of the list: column name, value, …
+    Private Shared Sub Edit(ByVal cp As syvevo_cp, ByVal dm As String, ByVal ParamArray cv() As Object)
+        Dim r As DataGridViewRow = cp.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) x.Cells("dm").Value = dm)
+        For i As Integer = 0 To cv.Length - 1 Step 2
+            r.Cells(cv(i)).Value = cv(i + 1)
+        Next
+    End Sub
+
+    ' Saves the list and opens the upload (上传); its count of tasks and the message of running them.
+    Private Shared Function Upload(ByVal main As EasyJXC.EasyJXC, ByVal cp As syvevo_cp) As String()
+        cp.Button2.PerformClick()
+        Dim fp As syvevo_fp = main.MdiChildren.OfType(Of syvevo_fp)().Last()
+        Dim r As New List(Of String) From {fp.Label11.Text}
+        If fp.Button1.Enabled Then r.AddRange(Boxes(Sub() fp.Button1.PerformClick()))
+        fp.Close()
+        Return r.ToArray()
     End Function
 
     Private Shared Function Cp(ByVal col As String, ByVal dm As String) As String
         Return lstool.SQL_Select_One_Values("select " & col & " from cp where dm=@p0", "0", True, {dm})
     End Function
 
+    ' What the platform holds for this member: db 0 buy listings, 1 products (id, update time).
+    Private Function Platform(ByVal db As Integer) As String
+        Return Text.RegularExpressions.Regex.Replace(lstool.GetHTMLPage("http://www.syvevo.example/services/cpfb_get.php?db=" & db & "&uid=" & uid), ">\s+<", "><")
+    End Function
+
     <Fact>
-    Public Sub PublishUpdateAndRemoveFollowThePlatform()
+    Public Sub PublishWhatTheProductListTicks()
         Dim main As EasyJXC.EasyJXC = SignIn()
-        SetMember(main, uid, "shop", "secret")
-        ' A buy listing (sx3, platform list 0) and a product (sx2, list 1), neither with a thumbnail.
-        lstool.SQL_Update("insert into cp(dm,mc,sx3,updatetime) values('P1','甲',1,100)", "0")
-        lstool.SQL_Update("insert into cp(dm,mc,sx2,updatetime,updatetime1) values('P2','乙',1,100,200)", "0")
+        lstool.SQL_Update("insert into cp(dm,mc) values('P1','甲'),('P2','乙')", "0")
+        Dim th As String = Path.Combine(Application.StartupPath, "thumb", uid & ".png")
+        File.WriteAllBytes(th, {1, 2, 3})
+        Try
+            ' Without member settings the platform takes no listing; the thumbnail is uploaded all the same.
+            Dim list As syvevo_cp = OpenPublish(main)
+            Edit(list, "P1", "sx3", True, "price", 5, "thumb", uid & ".png")
+            Assert.Equal({"2", "有：1个任务更新失败！"}, Upload(main, list))
 
-        Dim fp As syvevo_fp = OpenPublish(main)
-        Assert.Equal("2", fp.Label11.Text)
-        Assert.Equal({"更新任务全部执行完毕！"}, Boxes(Sub() fp.Button1.PerformClick()))
-        Dim sjid As String = Cp("syvevo_sjid", "P1")
-        Dim cpid As String = Cp("syvevo_cpid", "P2")
-        Assert.True(Val(sjid) > 0 And Val(cpid) > 0)
-        fp.Close()
+            SetMember(main, uid, "shop", "secret")
+            Edit(list, "P2", "sx2", True, "price", 8)
+            Assert.Equal({"3", "更新任务全部执行完毕！"}, Upload(main, list))
+            Assert.Equal("8", Cp("price", "P2"))
+            Assert.Contains("<ybcinid>" & Cp("syvevo_sjid", "P1") & "</ybcinid><upt>" & Cp("updatetime", "P1") & "</upt>", Platform(0))
+            Assert.Contains("<ybcinid>" & Cp("syvevo_cpid", "P2") & "</ybcinid><upt>" & Cp("updatetime1", "P2") & "</upt>", Platform(1))
 
-        ' Change the product, take the listing off: one update, one removal.
-        lstool.SQL_Update("update cp set updatetime1=300 where dm='P2'", "0")
-        lstool.SQL_Update("update cp set sx3=0 where dm='P1'", "0")
-        fp = OpenPublish(main)
-        Assert.Equal("2", fp.Label11.Text)
-        Assert.Equal({"更新任务全部执行完毕！"}, Boxes(Sub() fp.Button1.PerformClick()))
-        Assert.Equal("0", Cp("syvevo_sjid", "P1"))
-        Assert.Equal(cpid, Cp("syvevo_cpid", "P2"))
-        fp.Close()
-
-        fp = OpenPublish(main)
-        Assert.Equal("0", fp.Label11.Text)
-        Assert.False(fp.Button1.Enabled)
+            ' A change saved a second later is sent as an update; an unticked listing is removed.
+            Threading.Thread.Sleep(1000)
+            Edit(list, "P2", "price", 9)
+            Edit(list, "P1", "sx3", False)
+            Assert.Equal({"2", "更新任务全部执行完毕！"}, Upload(main, list))
+            Assert.DoesNotContain("<ybcinid>", Platform(0))
+            Assert.Contains("<upt>" & Cp("updatetime1", "P2") & "</upt>", Platform(1))
+            Assert.Equal({"0"}, Upload(main, list))
+        Finally
+            File.Delete(th)
+        End Try
     End Sub
 
     ' Member settings are kept for the next sign-in, which asks the membership service: it finds no

@@ -596,7 +596,7 @@ Public Class EasyJXC
     End Sub
 
     Private Sub 发布管理ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 发布管理ToolStripMenuItem.Click
-        Dim newChildForm As New syvevo_fp()
+        Dim newChildForm As New syvevo_cp()
         newChildForm.MdiParent = Me
         newChildForm.Show()
     End Sub
