@@ -9,7 +9,7 @@ Public Class EasyrunTests
         For Each c As String In {"mc", "host", "exe", "ver", "ver2", "softid"}
             t.Columns.Add(c)
         Next
-        t.Rows.Add(Array.ConvertAll({"EasyJXC", "www.seldalia.com", prog, "1", ver, "1"}, Function(s) form.Encrypt(s)))
+        t.Rows.Add(Array.ConvertAll({"EasyJXC", "www.seldalia.com", prog, "1", ver, "1"}, Function(s) form.Encrypt(s, "&%!@?,:*")))
         t.WriteXml(file)
     End Sub
 

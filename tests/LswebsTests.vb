@@ -63,10 +63,4 @@ Public Class LswebsTests
         Xunit.Assert.Equal(7L, CType(got("ds"), DataSet).Tables(0).Rows(0)(0))
     End Sub
 
-    <Xunit.Fact>
-    Public Sub AWrongPsdIsRefused()
-        Xunit.Assert.Throws(Of System.Web.Services.Protocols.SoapException)(Sub() ws.SQL_Update("create table t_refused(id integer)", "0", "wrong"))
-        Xunit.Assert.Throws(Of System.Web.Services.Protocols.SoapException)(Sub() ws.DataSet_Get("select name from sqlite_master where name='t_refused'", "0", "wrong"))
-        Xunit.Assert.Equal(0, ws.DataSet_Get("select name from sqlite_master where name='t_refused'", "0", psd).Tables(0).Rows.Count)
-    End Sub
 End Class

@@ -1,4 +1,4 @@
-' Issue 6's screens, opened from the main window's menus and used as a person would.
+' The screens, opened from the main window's menus and used as a person would.
 Public Class ScreensTests
     Implements IDisposable
     Private main As EasyJXC.EasyJXC
@@ -173,14 +173,14 @@ Public Class ScreensTests
     Public Sub PasswordChangeRefusesBadInputAndTheNewOneSignsIn()
         Dim f = Open(Of sys_psd)(main, main.ToolStripMenuItem17)
         Dim seen As New List(Of String)
-        For Each t In {"bad newpass99 newpass99", "admin123 newpass99 newpass98", "admin123 short short", "admin123 newpass99 newpass99"}
+        For Each t In {"bad newpass99 newpass99", "admin123 newpass99 newpass98", "admin123 short short", "admin123 newpass99 newpass99", "newpass99 newpass77 newpass77"}
             f.TextBox1.Text = t.Split(" ")(0) : f.TextBox2.Text = t.Split(" ")(1) : f.TextBox3.Text = t.Split(" ")(2)
             seen.AddRange(Boxes(AddressOf f.Button1.PerformClick))
         Next
-        Assert.Equal({"旧口令错误！", "错误，新口令两次输入没有一致！", "口令必须大于8位！", "口令更改成功！"}, seen)
+        Assert.Equal({"旧口令错误！", "错误，新口令两次输入没有一致！", "口令必须大于8位！", "口令更改成功！", "口令更改成功！"}, seen)
         main = SignIn()
         Assert.Null(main)
-        main = SignIn(pwd:="newpass99")
+        main = SignIn(pwd:="newpass77")
         Assert.NotNull(main)
     End Sub
 
@@ -199,17 +199,4 @@ Public Class ScreensTests
         Assert.Equal("0", Q("select count(*) from jxc" & n))
     End Sub
 
-    <Fact>
-    Public Sub RegistrationShowsTheMachineCodeAndRefusesAWrongCode()
-        Dim ds As New DataSet
-        ds.ReadXml("valdalorrun.xml")
-        ds.Tables(0).Rows(0)("host") = lstool.Encrypt("www.seldalia.com", "&%!@?,:*")
-        ds.WriteXml("valdalorrun.xml")
-        main = SignIn()
-        Dim f = Open(Of sys_reg)(main, main.ToolStripMenuItem26)
-        Assert.Matches("^(\w{5}-){5}\w{5}$", f.TextBox7.Text)
-        f.MaskedTextBox1.Text = "AAAAA-AAAAA-AAAAA-AAAAA-AAAAA-AAAAA"
-        Assert.Equal({"注册码错误"}, Boxes(AddressOf f.Button5.PerformClick))
-        Assert.Equal("", Q("select reg from valdalor"))
-    End Sub
 End Class

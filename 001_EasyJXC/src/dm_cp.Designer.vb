@@ -462,7 +462,7 @@ Partial Class dm_cp
         '
         Me.Label30.Location = New System.Drawing.Point(3, 357)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(105, 12)
+        Me.Label30.Size = New System.Drawing.Size(105, 16)
         Me.Label30.TabIndex = 50
         Me.Label30.Text = "ext6"
         Me.Label30.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -480,7 +480,7 @@ Partial Class dm_cp
         '
         Me.Label29.Location = New System.Drawing.Point(3, 331)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(105, 12)
+        Me.Label29.Size = New System.Drawing.Size(105, 16)
         Me.Label29.TabIndex = 48
         Me.Label29.Text = "ext5"
         Me.Label29.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -498,7 +498,7 @@ Partial Class dm_cp
         '
         Me.Label28.Location = New System.Drawing.Point(3, 305)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(105, 12)
+        Me.Label28.Size = New System.Drawing.Size(105, 16)
         Me.Label28.TabIndex = 46
         Me.Label28.Text = "ext4"
         Me.Label28.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -534,7 +534,7 @@ Partial Class dm_cp
         '
         Me.Label27.Location = New System.Drawing.Point(3, 279)
         Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(105, 12)
+        Me.Label27.Size = New System.Drawing.Size(105, 16)
         Me.Label27.TabIndex = 42
         Me.Label27.Text = "ext3"
         Me.Label27.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -543,7 +543,7 @@ Partial Class dm_cp
         '
         Me.Label26.Location = New System.Drawing.Point(5, 256)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(103, 12)
+        Me.Label26.Size = New System.Drawing.Size(103, 16)
         Me.Label26.TabIndex = 41
         Me.Label26.Text = "ext2"
         Me.Label26.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -552,7 +552,7 @@ Partial Class dm_cp
         '
         Me.Label25.Location = New System.Drawing.Point(8, 227)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(100, 12)
+        Me.Label25.Size = New System.Drawing.Size(100, 16)
         Me.Label25.TabIndex = 40
         Me.Label25.Text = "ext1"
         Me.Label25.TextAlign = System.Drawing.ContentAlignment.MiddleRight

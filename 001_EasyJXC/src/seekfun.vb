@@ -24,7 +24,7 @@ Module seekfun
         If _syswd Then
             lstool.ComboBox_Bind_Data(cb, "select mc,dm from wd where zl=0 order by dm", True, "0")
         Else
-            lstool.ComboBox_Bind_Data(cb, "select mc,dm from wd where zl=0 and dm=" & _userwd, False, "0")
+            lstool.ComboBox_Bind_Data(cb, "select mc,dm from wd where zl=0 and dm=@p0", False, "0", {_userwd})
         End If
         If cb.Items.Count > 0 Then cb.SelectedIndex = 0
     End Sub

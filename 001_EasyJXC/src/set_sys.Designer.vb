@@ -182,7 +182,7 @@ Partial Class set_sys
         'CheckedListBox1
         '
         Me.CheckedListBox1.CheckOnClick = True
-        Me.CheckedListBox1.Items.AddRange(New Object() {"暂停非管理员登录", "POS销售打印小票", "备用标志3", "期初数据录入结束", "备用标志5", "备用标志6", "备用标志7", "备用标志8", "备用标志9", "备用标志10"})
+        Me.CheckedListBox1.Items.AddRange(New Object() {"暂停非管理员登录", "POS销售打印小票", "备用标志3", "期初数据录入结束", "借入借出单打印不显示价格", "备用标志6", "备用标志7", "备用标志8", "备用标志9", "备用标志10"})
         Me.CheckedListBox1.Location = New System.Drawing.Point(8, 20)
         Me.CheckedListBox1.Name = "CheckedListBox1"
         Me.CheckedListBox1.Size = New System.Drawing.Size(284, 180)

@@ -30,6 +30,7 @@ Public Class sys_psd
         sqlstr = "update users set pwd='" & lstool.Encrypt_HashPassword(TextBox2.Text, "MD5") & "' where id=" & _users(0)
 
         lstool.SQL_Update(sqlstr, "0")
+        _users(3) = lstool.Encrypt_HashPassword(TextBox2.Text, "MD5")
         MsgBox("口令更改成功！")
     End Sub
 

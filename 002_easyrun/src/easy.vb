@@ -5,7 +5,7 @@ Imports System.Data.OleDb
 Public Class easy
     Dim ds As New DataSet
     Dim soft As String
-    Public Function Encrypt(ByVal strText As String, Optional ByVal key As String = "&%!@?,:*") As String
+    Public Function Encrypt(ByVal strText As String, Optional ByVal key As String = "CHANGEME") As String
         Dim byKey() As Byte = {}
         Dim IV() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
         Try
@@ -21,7 +21,7 @@ Public Class easy
             Return ex.Message
         End Try
     End Function
-    Public Function Decrypt(ByVal strText As String, Optional ByVal key As String = "&%!@?,:*") As String
+    Public Function Decrypt(ByVal strText As String, Optional ByVal key As String = "CHANGEME") As String
         Dim byKey() As Byte = {}
         Dim IV() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
         Dim inputByteArray(strText.Length) As Byte

@@ -103,16 +103,16 @@ Partial Public Class LSFun
     ' Lists the first column of sql and carries the second (else the first) as SelectedValue;
     ' addBlank puts an empty item first. The values are carried as text: Mono's list controls find
     ' a SelectedValue that is set by Equals, and the screens set it from the text of a record.
-    Public Shared Sub ComboBox_Bind_Data(ByVal cb As ComboBox, ByVal sql As String, Optional ByVal addBlank As Boolean = False, Optional ByVal conn As String = "0")
-        Bind(cb, sql, addBlank, conn)
+    Public Shared Sub ComboBox_Bind_Data(ByVal cb As ComboBox, ByVal sql As String, Optional ByVal addBlank As Boolean = False, Optional ByVal conn As String = "0", Optional ByVal pars() As Object = Nothing)
+        Bind(cb, sql, addBlank, conn, pars)
     End Sub
 
     Public Sub ListBox_Bind_Data(ByVal lb As ListBox, ByVal sql As String, Optional ByVal addBlank As Boolean = False, Optional ByVal conn As String = "0")
         Bind(lb, sql, addBlank, conn)
     End Sub
 
-    Private Shared Sub Bind(ByVal lc As ListControl, ByVal sql As String, ByVal addBlank As Boolean, ByVal conn As String)
-        Dim src As DataTable = Fill(sql, conn, Nothing).Tables(0)
+    Private Shared Sub Bind(ByVal lc As ListControl, ByVal sql As String, ByVal addBlank As Boolean, ByVal conn As String, Optional ByVal pars() As Object = Nothing)
+        Dim src As DataTable = Fill(sql, conn, pars).Tables(0)
         Dim t As DataTable = src.Clone()
         For Each col As DataColumn In t.Columns
             col.DataType = GetType(String)
