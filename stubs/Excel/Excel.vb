@@ -124,6 +124,11 @@ Public Class Worksheet
 
     Public Sub PrintPreview()
         Dim dlg As New PrintPreviewDialog With {.Document = Document(), .Text = Name}
+        ' Mono's own print button (the toolbar's first) prints nothing, and the previewed document
+        ' stays tied to the preview: the button prints the sheet afresh.
+        For Each tb As ToolBar In dlg.Controls.OfType(Of ToolBar)()
+            AddHandler tb.ButtonClick, Sub(s, e) If e.Button Is tb.Buttons(0) Then PrintOut()
+        Next
         dlg.Show()
     End Sub
 
