@@ -69,12 +69,12 @@ Module seekfun
         Next
     End Sub
 
-    ' Print preview of the grid through the project's previewgrid.
+    ' Print of the grid's table, as seek_wlz prints.
     Friend Sub pntgrid(ByVal g As DataGridView, ByVal title As String)
-        Dim p As New previewgrid
-        p.MyDataGridView = g
-        p.Title = title
-        p.PrintPreview()
+        Dim t As DataTable = g.DataSource
+        If t Is Nothing Then Exit Sub
+        lstool.DataSet_Pnt(t.DataSet, "0", _dw(1), title, Nothing, 14.25D, 10, _PrintPreview, True)
+        lstool.PC_KillProcess("EXCEL")
     End Sub
 
     ' Export of the grid's table, as seek_wlz exports.
