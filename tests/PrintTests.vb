@@ -1,5 +1,6 @@
-' Printing and export (issue 5): a saved document printed by pntpz through the Excel stand-in and
-' the printer (CUPS with cups-pdf, pages in ~/PDF), and a screen's export read back from its file.
+' Printing and export: a saved document (F8) and a query screen's grid printed as a user prints
+' them, through the Excel stand-in's preview and its print button to the printer (CUPS with
+' cups-pdf, pages in ~/PDF), and a screen's export read back from its file.
 Public Class PrintTests
     Private ReadOnly y As String
 
@@ -9,25 +10,38 @@ Public Class PrintTests
         y = lstool.SQL_Select_One_Values("select yyyy from valdalor", "0", True)
         _yyyy = y : _yyyy0 = y : _userwd = 1 : _syswd = False
         _dw = New String(21) {} : _dw(1) = "测试商行"
-        _PrintPreview = False
     End Sub
 
     Private Function Sheet(ByVal name As String) As String()()
         Return File.ReadAllLines(_tmpps & name).Select(Function(l) l.Split(ControlChars.Tab)).ToArray()
     End Function
 
+    Private ReadOnly pdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    Private Function Pdfs() As String()
+        Return If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir, "*.pdf"), New String() {})
+    End Function
+
     ' The text of the PDFs that appear in ~/PDF beside the ones in before and hold mark, waiting
     ' up to a minute for n of them (cups-pdf writes them after the job has gone).
     Private Function NewPdfs(ByVal before As String(), ByVal mark As String, ByVal n As Integer) As String()
-        Dim dir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim found As String() = {}
         For t = 1 To 120
-            If Directory.Exists(dir) Then found = Directory.GetFiles(dir, "*.pdf").Except(before).Select(AddressOf PdfText).Where(Function(x) x.Contains(mark)).ToArray()
+            found = Pdfs().Except(before).Select(AddressOf PdfText).Where(Function(x) x.Contains(mark)).ToArray()
             If found.Length >= n Then Exit For
             Threading.Thread.Sleep(500)
         Next
         Return found
     End Function
+
+    ' Presses the print button (the toolbar's first) of each open print preview, then closes it.
+    Private Sub PressPrint()
+        For Each dlg In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToArray()
+            Dim tb = dlg.Controls.OfType(Of ToolBar)().Single()
+            GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+            dlg.Dispose()
+        Next
+    End Sub
 
     Private Function PdfText(ByVal f As String) As String
         Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
@@ -47,10 +61,11 @@ Public Class PrintTests
             lstool.SQL_Update("insert into jxc" & y & "(m,wd,ck,bh,cp,dw,ydj,sl0,dj0,jg0,ry1,ry2,ry3) values(1,1,1,'" & bh & "','t_p" & (i Mod 3 + 1) & "','t_s','Y9'," & i & ",2," & 2 * i & ",'张三','李四','王五')", "0")
         Next
         lstool.SQL_Update("insert into wlz" & y & "(m,wd,bh,dw,hk,zk,jf,df,yg) values(1,1,'" & bh & "','t_s',156,0,156,100,56)", "0")
-        Dim pdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim before As String() = If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir, "*.pdf"), New String() {})
+        Dim before As String() = Pdfs()
 
+        ' A preview a page; each prints when its print button is pressed.
         pntpz(bh)
+        PressPrint()
 
         ' The working copy holds the last page: header, lines 11 and 12, blank rows, then the total.
         Dim s = Sheet("dj_pnt.xls")
@@ -73,6 +88,27 @@ Public Class PrintTests
         Assert.Matches("小计\s+55\s+110", pages(0))
         Assert.Contains(bh & "(2/2)", pages(1))
         Assert.Contains("欠款：56", pages(1))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentQueryPrintsItsRowsAndTotal()
+        ' seek_dj1 (单据查询): 查询 (Button1), 打印 (Button3), then the preview's print button.
+        Dim bh As String = "K011" & y & "0100001"
+        lstool.SQL_Update("insert into dw(dm,dwmc,zl) values('t_c','客户丙',0)", "0")
+        lstool.SQL_Update("insert into jxc" & y & "(m,wd,ck,bh,dw,sl1,jg1) values(1,1,1,'" & bh & "','t_c',3,45)", "0")
+        Dim before As String() = Pdfs()
+        Dim f As New seek_dj1
+        f.Show()
+        f.ComboBox2.SelectedIndex = 0   ' 全年
+        f.Button1.PerformClick()
+        f.Button3.PerformClick()
+        PressPrint()
+        f.Close()
+
+        Dim page = NewPdfs(before, bh, 1).Single()
+        Assert.Contains("单据查询", page)
+        Assert.Matches(bh & ".*客户丙\s+1\s+0\s+0\s+3\s+45", page)
+        Assert.Matches("合 计 ===\s+1\s+0\s+0\s+3\s+45", page)
     End Sub
 
     <Fact>
