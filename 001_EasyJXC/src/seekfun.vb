@@ -81,12 +81,7 @@ Module seekfun
     Friend Sub xlsgrid(ByVal g As DataGridView, ByVal title As String)
         Dim t As DataTable = g.DataSource
         If t Is Nothing Then Exit Sub
-        Dim ds As DataSet = t.DataSet
-        If ds Is Nothing Then
-            ds = New DataSet
-            ds.Tables.Add(t)
-        End If
-        lstool.out2xls(ds, "0", "导出_" & title & ".xls", _tmpps, True, True)
+        lstool.out2xls(t.DataSet, "0", "导出_" & title & ".xls", _tmpps, True, True)
         lstool.PC_KillProcess("EXCEL")
     End Sub
 End Module
