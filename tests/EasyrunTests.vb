@@ -70,8 +70,9 @@ Public Class EasyrunTests
         IO.File.WriteAllText(IO.Path.Combine(app, "prog"), "#!/bin/sh" & vbLf & "echo started > started.txt" & vbLf)
         Process.Start("chmod", "+x """ & IO.Path.Combine(app, "prog") & """").WaitForExit()
         WriteRun(IO.Path.Combine(app, "valdalorrun.xml"), "prog", "1")
-        For Each ver As String In {"1", "2"}
+        For Each ver As String In {"1", "2", "3"}
             WriteSite(remote, ver, "b.txt")
+            If ver = "3" Then IO.File.Delete(IO.Path.Combine(remote, "easynewfile.xml"))   ' a site without its file list
             IO.File.Delete(started)
             Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & GetType(easyrun.easy).Assembly.Location & """") With {.UseShellExecute = False, .WorkingDirectory = app})
             Xunit.Assert.True(p.WaitForExit(60000))
@@ -80,9 +81,9 @@ Public Class EasyrunTests
                 Threading.Thread.Sleep(100)
             Next
             Xunit.Assert.True(IO.File.Exists(started))
-            Xunit.Assert.True(IO.File.Exists(IO.Path.Combine(app, "b.txt")) = (ver = "2"), "version " & ver & ": update only for another version (is www.baidu.com mapped to 127.0.0.1?)")
+            Xunit.Assert.True(IO.File.Exists(IO.Path.Combine(app, "b.txt")) = (ver <> "1"), "version " & ver & ": update only for another version (is www.baidu.com mapped to 127.0.0.1?)")
+            If ver = "2" Then Xunit.Assert.Equal(IO.File.ReadAllText(IO.Path.Combine(remote, "valdalorrun.xml")), IO.File.ReadAllText(IO.Path.Combine(app, "valdalorrun.xml")))
         Next
-        Xunit.Assert.Equal(IO.File.ReadAllText(IO.Path.Combine(remote, "valdalorrun.xml")), IO.File.ReadAllText(IO.Path.Combine(app, "valdalorrun.xml")))
     End Sub
 
     <Xunit.Fact>

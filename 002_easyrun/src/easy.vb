@@ -137,7 +137,10 @@ Public Class easy
             End Try
         End If
         If canupdate Then
-            upsys()
+            Try
+                upsys()
+            Catch ex As Exception
+            End Try
         End If
         Dim myNewProcess As New Process
         myNewProcess.StartInfo.FileName = Trim(mystrarr(0, 2))
@@ -156,7 +159,7 @@ Public Class easy
         End If
         If upflag Then
             Dim mystrarr3(,) As String = Xml2Array("easynewfile.xml")
-            Dim h, a, b As Integer
+            Dim h, a, b, v As Integer
             b = mystrarr3.GetUpperBound(0)
             runexe = ""
             Label1.Refresh()
@@ -166,9 +169,9 @@ Public Class easy
             h = Int(100 / (b + 1))
             For a = 0 To b
                 Application.DoEvents()
-                h = ProgressBar1.Value + h
-                If h > 100 Then h = 100
-                ProgressBar1.Value = h
+                v = ProgressBar1.Value + h
+                If v > 100 Then v = 100
+                ProgressBar1.Value = v
                 ProgressBar1.Refresh()
                 Dim filename As String = mystrarr3(a, 0)
                 Dim filetime As String = mystrarr3(a, 1)
@@ -190,7 +193,7 @@ Public Class easy
                         My.Computer.Network.DownloadFile(filesoft, filename)
                     End If
                     If UCase(filerun) = "TRUE" Then '是否运行
-                        runexe = filerun
+                        runexe = filename
                         Dim myNewProcess As New Process
                         myNewProcess.StartInfo.FileName = filename
                         myNewProcess.Start()
