@@ -36,6 +36,15 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub PayablesFollowThePurchaseRightsNotTheGoodsRight()
+        For Each u In {"goods q1", "back q3"}
+            lstool.SQL_Update("insert into users(name,un,pwd,wd,ck," & u.Split(" ")(1) & ") values(@p0,@p0,@p1,1,1,1)", "0", {u.Split(" ")(0), lstool.Encrypt_HashPassword("pass1234")})
+        Next
+        Assert.False(SignIn("goods", "pass1234").应付款ToolStripMenuItem.Enabled)
+        Assert.True(SignIn("back", "pass1234").应付款ToolStripMenuItem.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub ExitAsksFirstAndNoKeepsTheWindow()
         Dim main = SignIn()
         Assert.Equal({"是否真要退出系统?"}, Boxes(AddressOf main.退出ToolStripMenuItem1.PerformClick, DialogResult.No))

@@ -47,8 +47,9 @@ Public Class ScreensTests
     <Fact>
     Public Sub ReceiptMovesTheCustomersBalanceAndAnEditKeepsItsNote()
         Dim f = Open(Of hk_sz)(main, main.收销售货款ToolStripMenuItem)
+        f.Button1.PerformClick()
+        Assert.False(f.Button6.Enabled)                                  ' a new entry has nothing to delete
         Boxes(Sub()
-                  f.Button1.PerformClick()
                   f.TextBox2.Text = "二" : f.TextBox2.Focus() : f.TextBox5.Focus()
                   Row(f, f.LsDataGridViewdw, 0, "LsDataGridViewdw_CellDoubleClick")
                   f.TextBox5.Text = "12.5" : f.TextBox11.Text = "定金" : f.Button5.PerformClick()
@@ -71,9 +72,10 @@ Public Class ScreensTests
     <Fact>
     Public Sub OtherIncomeIsListedByClassWithATotal()
         Sql("insert into dm(zl,mc) values(5,'租金'),(5,'利息')")
+        Sql("insert into szz" & _yyyy & "(m,wd,sfzl,jg1) values(" & _mm & ",1,'房租',70)")   ' an expense
         Dim f = Open(Of qtsz)(main, main.其他收入ToolStripMenuItem)
         Boxes(Sub()
-                  For Each a In {"1:100", "2:30", "2:9.5"}
+                  For Each a In {"1:1,000", "2:30", "2:9.5"}
                       f.Button1.PerformClick() : f.ComboBox1.SelectedIndex = Val(a) : f.TextBox5.Text = a.Substring(2) : f.Button5.PerformClick()
                   Next
               End Sub)
@@ -86,6 +88,8 @@ Public Class ScreensTests
         Row(f, f.DataGridView1, 1, "DataGridView1_CellDoubleClick")
         Boxes(AddressOf f.Button6.PerformClick, DialogResult.Yes)
         Assert.Equal("40,40", Col(f.DataGridView1, "jg"))
+        f.Button3.PerformClick()
+        Assert.Equal("1000,40,1040", Col(f.DataGridView1, "jg"))
     End Sub
 
     <Fact>
@@ -94,9 +98,9 @@ Public Class ScreensTests
         Boxes(Sub()
                   f.TextBox1.Text = "供" : f.TextBox1.Focus() : f.TextBox2.Focus()
                   f.Button8.PerformClick()
-                  f.TextBox2.Text = "500" : f.Button1.PerformClick()
+                  f.TextBox2.Text = "1,500" : f.Button1.PerformClick()
               End Sub)
-        Assert.Equal("500", Q("select yg from dw where dm='S01'"))
+        Assert.Equal("1500", Q("select yg from dw where dm='S01'"))
         Row(f, f.DataGridView1, 0, "DataGridView1_CellDoubleClick")
         f.TextBox2.Text = "300"
         Boxes(AddressOf f.Button1.PerformClick)
@@ -143,9 +147,9 @@ Public Class ScreensTests
         Dim f = Open(Of dm_cp)(main, main.商品维护ToolStripMenuItem)
         f.Button1.PerformClick()
         Node(f, f.TreeView2.Nodes(0).Nodes(0), "TreeView2_NodeMouseClick")
-        f.TextBox2.Text = "饼二" : f.TextBox5.Text = "3.5" : f.TextBox14.Text = "北京"
+        f.TextBox2.Text = "饼二" : f.TextBox5.Text = "1,003.5" : f.TextBox14.Text = "北京"
         Assert.Equal({"你新建的商品编码为0020042"}, Boxes(AddressOf f.Button5.PerformClick))
-        Assert.Equal("北京", Q("select ext2 from cp where dm='0020042'"))
+        Assert.Equal("北京,1003.5", Q("select ext2||','||xsdj from cp where dm='0020042'"))
         Row(f, f.DataGridView1, 0, "DataGridView1_CellDoubleClick")
         Assert.False(f.Button6.Visible)                                  ' P1 has stock
         Row(f, f.DataGridView1, 2, "DataGridView1_CellDoubleClick")
@@ -167,6 +171,10 @@ Public Class ScreensTests
         Boxes(AddressOf f.Button2.PerformClick, DialogResult.Yes)
         Assert.DoesNotContain("糖果", IO.File.ReadAllText("cpdm.xml"))
         Assert.NotEqual("x", Q("select ext1 from valdalor"))             ' sign-in rebuilds the trees
+        Node(f, f.TreeView1.Nodes(0), "TreeView1_NodeMouseClick")        ' 食品 under its own 饼干
+        Node(f, f.TreeView2.Nodes(0).Nodes(0), "TreeView2_NodeMouseClick")
+        Assert.Equal({"请选择所属分类"}, Boxes(AddressOf f.Button1.PerformClick))
+        Assert.Equal("0", Q("select fatherid from dm_tree where id=1"))
     End Sub
 
     <Fact>

@@ -153,6 +153,13 @@ Public Class SpInTests
         Assert.Equal({"对方编号应为字母C开头！", "编号错误，长度应为15位！"}, seen.Skip(seen.Count - 5).Take(2))
         Assert.StartsWith(ch & "已经办理过调拔入库", seen.Last())
         Assert.Equal({"10", "1"}, {Stock("P1"), N("count(*) from jxc where ydj='" & ch & "'")})
+        Dim y As Integer = CInt(_yyyy) - 1                                   ' a transfer of last year
+        lstool.SQL_Update("select * into jxc" & y & " from jxc where 1=2", "0")
+        lstool.SQL_Update("insert into jxc" & y & "(m,wd,ck,bh,cp,sl0,dj0,jg0) values(12,1,1,@p0,'P2',-2,5,-10)", "0", {"C001" & y & "1200001"})
+        d.Button17.PerformClick()
+        d.TextBox16.Text = "C001" & y & "1200001"
+        Boxed(AddressOf d.Button6.PerformClick)
+        Assert.Equal({"P2", "2"}, {d.LsDataGridView2.Item("dm", 0).Value, CStr(d.LsDataGridView2.Item("sl", 0).Value)})
     End Sub
 
     <Fact>

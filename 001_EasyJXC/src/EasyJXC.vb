@@ -110,7 +110,7 @@ Public Class EasyJXC
         Me.付款ToolStripMenuItem.Enabled = easyjxcfun._q3 Or easyjxcfun._q4 Or easyjxcfun._q9 Or easyjxcfun._q10
 
         Me.应收款ToolStripMenuItem1.Enabled = easyjxcfun._q5 Or easyjxcfun._q7 Or easyjxcfun._q9 Or easyjxcfun._q10
-        Me.应付款ToolStripMenuItem.Enabled = easyjxcfun._q2 Or easyjxcfun._q3 Or easyjxcfun._q9 Or easyjxcfun._q10
+        Me.应付款ToolStripMenuItem.Enabled = easyjxcfun._q3 Or easyjxcfun._q4 Or easyjxcfun._q9 Or easyjxcfun._q10
         Me.其他收付ToolStripMenuItem.Enabled = easyjxcfun._q9 Or easyjxcfun._q10
         Me.ToolStripMenuItem18.Enabled = easyjxcfun._q10
         Me.经营状况ToolStripMenuItem.Enabled = easyjxcfun._q10

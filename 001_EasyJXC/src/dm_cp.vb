@@ -341,6 +341,7 @@ Public Class dm_cp
         ' The price goes into the statement without quotes, so it has to pass IsNumeric here. The
         ' discount comes from the NumericUpDown and is always a number.
         If IsNumeric(xml_xsdj) = False Then MsgBox("单价应为数字!") : TextBox5.Focus() : Exit Sub
+        xml_xsdj = CDec(xml_xsdj).ToString(Globalization.CultureInfo.InvariantCulture)
 
         newdm = False
         If xml_dm = "" Then

@@ -90,6 +90,12 @@ Public Class dm_tree_edit
             MsgBox("请选择所属分类") : Exit Sub
         End If
         mysuper = CStr(mysuperid)
+        ' A parent inside the entry's own branch would make a cycle: walk up from it to the root.
+        Dim up As String = mysuper
+        Do While myid <> 0 And up <> "0" And up <> ""
+            If up = myid Then MsgBox("请选择所属分类") : Exit Sub
+            up = lstool.SQL_Select_One_Values("select fatherid from dm_tree where id=" & up, "0", True)
+        Loop
         mysql = ""
         ' A myid of 0 means a new entry, so insert; any other id updates that row.
         If myid = 0 Then

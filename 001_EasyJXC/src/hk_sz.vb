@@ -18,6 +18,7 @@ Public Class hk_sz
         TextBox5.Text = 0
         TextBox11.Text = ""
         Labeldw.Text = ""
+        Button6.Enabled = False
         If zl = "U" Then
             fx = "0"
         Else
@@ -80,6 +81,7 @@ Public Class hk_sz
             Labeldw.Text = Trim(lstool.SQL_Select_One_Values("select dwmc from dw where  dm='" & Replace(tmp(5), "'", "''") & "'  ", "0", True) & "")
             DateTimePicker1.Value = CDate(tmp(11))
             Label1.Text = Me.Text & "人：" & tmp(10)
+            Button6.Enabled = True
             Panel1.Visible = True
         End If
     End Sub

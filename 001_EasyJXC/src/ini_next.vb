@@ -29,7 +29,7 @@ Public Class ini_next
             Case 3
                 isnext = easyjxcfun.lstool.SQL_Select_One_Values("SELECT [name] FROM(msysobjects) WHERE [name]='jxc" & nextyyyy & "'", "0", True)
             Case Else
-                isnext = easyjxcfun.lstool.SQL_Select_One_Values("SELECT name FROM sys.sysdatabases WHERE name='jxc" & nextyyyy & "'", "0", True)
+                isnext = easyjxcfun.lstool.SQL_Select_One_Values("SELECT name FROM sys.tables WHERE name='jxc" & nextyyyy & "'", "0", True)
         End Select
         ' Only the jxc table's existence is checked. The wlz and szz tables are assumed to exist
         ' whenever it does.

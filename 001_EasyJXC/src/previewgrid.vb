@@ -101,8 +101,6 @@ Public Class previewgrid
             ' Height of row	
             RowHeigth = size.Height
 
-            c.Dispose()
-
             Dim rc As System.Windows.Forms.DataGridViewRow
             For j = 0 To DGV.Rows.Count - 1
                 rc = DGV.Rows(j)
@@ -115,8 +113,6 @@ Public Class previewgrid
                         orgColumnsWidth(i) = size.Width
                     End If
                 End If
-
-                rc.Dispose()
             Next
 
         Next
@@ -125,8 +121,8 @@ Public Class previewgrid
 
     ''' <summary>
     ''' Tries scales from 100 down to 1 percent and returns the first one whose columns, each padded
-    ''' by wInc, fit pWidth. With widths {200, 300}, wInc 5 and pWidth 400, scale 78 gives 156 + 234
-    ''' + 10 = 400 and is returned.
+    ''' by wInc, fit pWidth, or 1 when none fits. With widths {200, 300}, wInc 5 and pWidth 400,
+    ''' scale 78 gives 156 + 234 + 10 = 400 and is returned.
     ''' </summary>
     Private Function GetFitWidthOfColumn(ByVal pWidth As Single) As Integer
         Dim iScaleCols As Integer
@@ -150,7 +146,7 @@ Public Class previewgrid
             End If
         Next
 
-        Return iScaleCols
+        Return Math.Max(iScaleCols, 1)
     End Function
 
 
@@ -158,6 +154,12 @@ Public Class previewgrid
         ' Fix truncates, so a scale of 78 gives 20 * 2 + 5 = 45 for a measured height of 20, and a
         ' scale of 40 gives 20 * 3 + 5 = 65; rows grow as columns shrink.
         RowHeigth = CSng(RowHeigth * Fix(100 / pScale + 1) + hInc)
+    End Sub
+
+    ' Each print or preview starts at the first row and measures again.
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.BeginPrint
+        pNo = 1
+        hi = 0
     End Sub
 
     Private Sub pd_PrintMain(ByVal sender As Object, ByVal e As PrintPageEventArgs)

@@ -35,9 +35,9 @@ Public Class qtsz
         Dim mystr, wdstr As String
         wdstr = ComboBox2.SelectedValue
         ' The amount column is aliased to jg, so the grid, the total and printing work the same in
-        ' both modes. The category filter is added only when a category is selected, with its
-        ' quotes doubled for the SQL literal.
-        mystr = "select szz" + _yyyy + ".id,rq,mc,sfzl,bz,jg" + zl + " as jg,lr  from szz" + _yyyy + ",wd where (wd=dm and zl=0) and wd=" + wdstr + " and m=" + _mm _
+        ' both modes; rows that carry an amount of the other mode are left out. The category filter
+        ' is added only when a category is selected, with its quotes doubled for the SQL literal.
+        mystr = "select szz" + _yyyy + ".id,rq,mc,sfzl,bz,jg" + zl + " as jg,lr  from szz" + _yyyy + ",wd where (wd=dm and zl=0) and wd=" + wdstr + " and m=" + _mm + " and jg" & (1 - zl) & "=0" _
                 & IIf(zlmc = "", "", " and sfzl='" & zlmc.Replace("'", "''") & "'")
         myds.Clear()
         myds = lstool.DataSet_Create(mystr, "0")
@@ -167,6 +167,7 @@ Public Class qtsz
             TextBox5.Focus()
             Exit Sub
         End If
+        zb = CDec(zb).ToString(Globalization.CultureInfo.InvariantCulture)
 
         tmdstr = ""
         ' An id of 0 means a new entry. Any other id updates that row.

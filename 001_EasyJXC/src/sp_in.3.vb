@@ -390,7 +390,7 @@ Partial Public Class sp_in
             TextBox3.Text = myz
             ' Lines are read before the confirmation. Answering No still sets TextBox3, hides the
             ' panel and starts a new document with no added rows.
-            myjh = easyjxcfun.lstool.SQL_Select_Some_Records("select ck,cp,sl0,dj0,jg0 from  jxc" & easyjxcfun._yyyy & " where bh='" & Replace(myz, "'", "''") & "'", "0")
+            myjh = easyjxcfun.lstool.SQL_Select_Some_Records("select ck,cp,sl0,dj0,jg0 from  jxc" & mystr1 & " where bh='" & Replace(myz, "'", "''") & "'", "0")
             If MsgBox("确信要办理批量调拔入库吗?", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
                 maxi = myjh.GetUpperBound(0)
                 For k = 0 To maxi

@@ -110,6 +110,7 @@ Public Class wlz_qcjc
             TextBox2.Focus()
             Exit Sub
         End If
+        yg = CDec(yg).ToString(Globalization.CultureInfo.InvariantCulture)
         Dim mysql As String = ""
         If myid = 0 Then
             wlzadd(wd, dm, yg)
