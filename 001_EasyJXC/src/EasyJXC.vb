@@ -261,12 +261,11 @@ Public Class EasyJXC
     End Sub
 
     ''' <summary>
-    ''' A bare file name, so help.chm is resolved against the current working directory, which can
-    ''' differ from the startup folder.
+    ''' Opens help.chm from the program's own folder, whatever the working directory.
     ''' </summary>
     Private Sub TmpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmpToolStripMenuItem.Click
         Dim ProcessData As New Process
-        ProcessData.StartInfo.FileName = "help.chm"
+        ProcessData.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "help.chm")
         ProcessData.Start()
     End Sub
 

@@ -513,7 +513,7 @@ Public Class dm_cp
             ' a second one with the same code. Clearing first keeps values from the previous entry
             ' out of it.
             Dim okdm As String = easyjxcfun.lstool.SQL_Select_One_Values("select id from cp where dm='" & SqlStr(newdm) & "'", "0", True)
-            If okdm <> "" Then
+            If okdm <> "" AndAlso okdm <> CStr(myid) Then
                 Me.mkempty()
                 ' okdm holds the id as text, and it is converted to Integer on assignment.
                 myid = okdm

@@ -159,7 +159,7 @@ Public Class hk_sz
                 Dim tmp() As String = lstool.SQL_Select_One_Record("select wd,dw,df from wlz" + _yyyy + " where id=" & myid, "0")
                 wlzadd(CInt(tmp(0)), tmp(1), CDec(tmp(2))) '冲销以前的往来
                 wlzadd(wd, dw, yg) '做新的往来
-                dj = "update wlz" + _yyyy + " set dw='" & Replace(dw, "'", "''") & "',zffs='" & zffs & "',df=" & df & ", yg=" & yg.ToString(CultureInfo.InvariantCulture) & ",bz='" & bz & "',rq='" & rq & "',lr='" & _users(1) & "' where id=" & myid
+                dj = "update wlz" + _yyyy + " set wd=" & wd & ",dw='" & Replace(dw, "'", "''") & "',zffs='" & zffs & "',df=" & df & ", yg=" & yg.ToString(CultureInfo.InvariantCulture) & ",bz='" & bz & "',rq='" & rq & "',lr='" & _users(1) & "' where id=" & myid
             End If
             lstool.SQL_Update(dj, "0")
             dj_show(ComboBox2.SelectedValue)

@@ -56,7 +56,7 @@ Public Class login
 
             '写入到硬盘
 
-            Dim objStream As IO.Stream = IO.File.OpenWrite("c:\temp\easy.gif")
+            Dim objStream As IO.Stream = IO.File.Create("c:\temp\easy.gif")
 
             objBitmap.Save(objStream, System.Drawing.Imaging.ImageFormat.Gif)
 
@@ -85,7 +85,7 @@ Public Class login
 
             '写入到硬盘
 
-            Dim objStream As IO.Stream = IO.File.OpenWrite("c:\temp\easy.gif")
+            Dim objStream As IO.Stream = IO.File.Create("c:\temp\easy.gif")
 
             objBitmap.Save(objStream, System.Drawing.Imaging.ImageFormat.Gif)
 

@@ -210,7 +210,7 @@ Public Class previewgrid
 
         StartHeigth = StartHeigth + RowHeigth
 
-        While hi < DGV.Rows.Count And StartHeigth < e.MarginBounds.Height()
+        While hi < DGV.Rows.Count And StartHeigth < e.MarginBounds.Bottom()
 
             StartPos = e.MarginBounds.Left()
             Dim j As Integer = 0
@@ -252,12 +252,12 @@ Public Class previewgrid
                     sizeText = e.Graphics.MeasureString(Title, New Font("宋体", i, FontStyle.Bold))
                     If sizeText.Width < StartPos - e.MarginBounds.Left() Then
 
-                        e.Graphics.DrawString(Title, New Font("宋体", i, FontStyle.Bold), System.Drawing.Brushes.Black, (StartPos - e.MarginBounds.Left() - sizeText.Width) / 2 + e.MarginBounds.Left(), (MainStartHeigth - sizeText.Height) / 2)
+                        e.Graphics.DrawString(Title, New Font("宋体", i, FontStyle.Bold), System.Drawing.Brushes.Black, (StartPos - e.MarginBounds.Left() - sizeText.Width) / 2 + e.MarginBounds.Left(), (MainStartHeigth + e.MarginBounds.Top - sizeText.Height) / 2)
                         Exit For
                     End If
                 Next
             Else
-                e.Graphics.DrawString(Title, New Font("宋体", 30, FontStyle.Bold), System.Drawing.Brushes.Black, (StartPos - e.MarginBounds.Left() - sizeText.Width) / 2 + e.MarginBounds.Left(), (MainStartHeigth - sizeText.Height) / 2)
+                e.Graphics.DrawString(Title, New Font("宋体", 30, FontStyle.Bold), System.Drawing.Brushes.Black, (StartPos - e.MarginBounds.Left() - sizeText.Width) / 2 + e.MarginBounds.Left(), (MainStartHeigth + e.MarginBounds.Top - sizeText.Height) / 2)
             End If
         End If
 
@@ -268,7 +268,7 @@ Public Class previewgrid
         g.DrawLine(Pens.Black, StartPos, MainStartHeigth, StartPos, StartHeigth)
 
         ' A new page is requested only when rows remain and another row would pass the limit.
-        If StartHeigth + RowHeigth > e.MarginBounds.Height() And hi < DGV.Rows.Count Then
+        If StartHeigth + RowHeigth > e.MarginBounds.Bottom() And hi < DGV.Rows.Count Then
             e.HasMorePages = True
 
             pNo += 1
@@ -298,8 +298,7 @@ Public Class previewgrid
     End Sub
 
     Sub PrintPreviewFont()
-        FontDialog1.ShowDialog()
-        PrintFont = FontDialog1.Font()
+        If FontDialog1.ShowDialog() = DialogResult.OK Then PrintFont = FontDialog1.Font()
     End Sub
 
     Sub Print()

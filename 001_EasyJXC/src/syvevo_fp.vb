@@ -283,11 +283,12 @@ Public Class syvevo_fp
         i = 0
 
         Dim xsql, xt As String
+        Dim bh As String = ""
         For i = 0 To iid.GetUpperBound(0)
             ProgressBar1.Value = Math.Min(ProgressBar1.Maximum, ProgressBar1.Value + onerw)
             url = "http://www.syvevo.example/services/cpfb_set.php?cz=3&db=" & db & "&uid=" & _hy(0) & "&ybcinid=" & iid(i, 0)
             p = Trim(lstool.GetHTMLPage(url) & "")
-            ' A failed removal leaves jg short, but no item code is added to jgerr for it.
+            ' A failed removal leaves jg short and adds the platform id to jgerr.
             If IsNumeric(p) Then
                 If p > 0 Then
                     j = j + 1
@@ -305,10 +306,17 @@ Public Class syvevo_fp
                     End If
                     p = Trim(lstool.GetHTMLPage(url) & "")
                     lstool.SQL_Update(xsql, "0")
+                Else
+                    bh = bh & iid(i, 0) & "、"
                 End If
+            Else
+                bh = bh & iid(i, 0) & "、"
             End If
         Next
         jg = jg + j
+        If bh <> "" Then
+            jgerr = jgerr & "以下编号未能删除成功：" & bh & vbCrLf
+        End If
     End Sub
 
     Sub doup(ByVal iid(,) As String)
