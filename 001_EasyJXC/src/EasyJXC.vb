@@ -261,11 +261,12 @@ Public Class EasyJXC
     End Sub
 
     ''' <summary>
-    ''' Opens help.chm from the program's own folder, whatever the working directory.
+    ''' A bare file name, so help.chm is resolved against the current working directory, which can
+    ''' differ from the startup folder.
     ''' </summary>
     Private Sub TmpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmpToolStripMenuItem.Click
         Dim ProcessData As New Process
-        ProcessData.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "help.chm")
+        ProcessData.StartInfo.FileName = "help.chm"
         ProcessData.Start()
     End Sub
 
