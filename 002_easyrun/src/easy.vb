@@ -33,21 +33,20 @@ Public Class easy
             Dim cs As New System.Security.Cryptography.CryptoStream(ms, des.CreateDecryptor(byKey, IV), System.Security.Cryptography.CryptoStreamMode.Write)
             cs.Write(inputByteArray, 0, inputByteArray.Length)
             cs.FlushFinalBlock()
-            Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
-            Return encoding.GetString(ms.ToArray())
+            Return Encoding.UTF8.GetString(ms.ToArray())
         Catch ex As Exception
             Return ex.Message
         End Try
     End Function
-    Public Function Xml2Array(ByVal XmlFileNane As String, Optional ByVal IsEncrypted As Boolean = False, Optional ByVal key As String = "&%!@?,:*") As System.Array
+    Public Function Xml2Array(ByVal XmlFileName As String, Optional ByVal IsEncrypted As Boolean = False, Optional ByVal key As String = "&%!@?,:*") As System.Array
         Dim tempds As New DataSet
-        tempds.ReadXml(XmlFileNane)
+        tempds.ReadXml(XmlFileName)
         Dim myStrings(,) As String = DataSet2ArrayList(tempds) '读取XML表的数据
         Dim i As Integer = 0
         Dim j As Integer
         Dim iMaxStrings As Integer = myStrings.GetUpperBound(0) '行数
         Dim jMaxStrings As Integer = myStrings.GetUpperBound(1) '列行
-        For i = i To iMaxStrings
+        For i = 0 To iMaxStrings
             For j = 0 To jMaxStrings
                 If IsEncrypted = True Then
                     myStrings(i, j) = Decrypt(myStrings(i, j), key) '解密数据
@@ -165,7 +164,6 @@ Public Class easy
             Label1.Refresh()
             Application.DoEvents()
             Me.Show()
-            a = 1
             h = Int(100 / (b + 1))
             For a = 0 To b
                 Application.DoEvents()
