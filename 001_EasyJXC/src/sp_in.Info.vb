@@ -11,20 +11,20 @@ Partial Public Class sp_in
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim i As Integer
-        Dim x As DataRow
+        Dim mydr As DataRow
         For i = 0 To mydsolddj.Tables(0).Rows.Count - 1
             If mydsolddj.Tables(0).Rows(i).Item("sx") Then
-                x = myds.Tables(0).NewRow()
-                x.Item("dm") = mydsolddj.Tables(0).Rows(i).Item("dm")
-                x.Item("mc") = mydsolddj.Tables(0).Rows(i).Item("mc")
-                x.Item("xh") = mydsolddj.Tables(0).Rows(i).Item("xh")
-                x.Item("cs") = mydsolddj.Tables(0).Rows(i).Item("cs")
-                x.Item("jldw") = mydsolddj.Tables(0).Rows(i).Item("jldw")
-                x.Item("sl") = -mydsolddj.Tables(0).Rows(i).Item("sl")
-                x.Item("dj") = mydsolddj.Tables(0).Rows(i).Item("dj")
-                x.Item("jg") = -mydsolddj.Tables(0).Rows(i).Item("jg")
+                mydr = myds.Tables(0).NewRow()
+                mydr.Item("dm") = mydsolddj.Tables(0).Rows(i).Item("dm")
+                mydr.Item("mc") = mydsolddj.Tables(0).Rows(i).Item("mc")
+                mydr.Item("xh") = mydsolddj.Tables(0).Rows(i).Item("xh")
+                mydr.Item("cs") = mydsolddj.Tables(0).Rows(i).Item("cs")
+                mydr.Item("jldw") = mydsolddj.Tables(0).Rows(i).Item("jldw")
+                mydr.Item("sl") = -mydsolddj.Tables(0).Rows(i).Item("sl")
+                mydr.Item("dj") = mydsolddj.Tables(0).Rows(i).Item("dj")
+                mydr.Item("jg") = -mydsolddj.Tables(0).Rows(i).Item("jg")
 
-                myds.Tables(0).Rows.Add(x)
+                myds.Tables(0).Rows.Add(mydr)
             End If
 
 
@@ -67,7 +67,7 @@ Partial Public Class sp_in
         Dim rs() As String
         Dim sqlstr As String
         Dim mystr As String
-        Dim myck As String
+        Dim mywd As String
         Panelinfo.Visible = Not Panelinfo.Visible
         If Panelinfo.Visible = True Then
             GroupBox1.Text = "单位信息"
@@ -91,14 +91,14 @@ Partial Public Class sp_in
                     mystr = mystr & vbCrLf + vbCrLf & IIf(fx = "0", "应付金额：", "应收金额：") & rs(4)
                     Label38.Text = mystr
 
-                    myck = ComboBox0.SelectedValue
+                    mywd = ComboBox0.SelectedValue
 
                     sqlstr = ""
                     Select Case _net '数据库类型
                         Case 3
-                            sqlstr = "select top 10 left(cstr(rq),10) as myrq,bh,jf,df,yg from wlz" & _yyyy & " where  wd=" & myck & " and dw='" & mydm & "' order by id desc"
+                            sqlstr = "select top 10 left(cstr(rq),10) as myrq,bh,jf,df,yg from wlz" & _yyyy & " where  wd=" & mywd & " and dw='" & mydm & "' order by id desc"
                         Case Else
-                            sqlstr = "select top 10 convert(varchar(10),rq,120) as myrq,bh,jf,df,yg from wlz" & _yyyy & " where  wd=" & myck & " and dw='" & mydm & "' order by id desc"
+                            sqlstr = "select top 10 convert(varchar(10),rq,120) as myrq,bh,jf,df,yg from wlz" & _yyyy & " where  wd=" & mywd & " and dw='" & mydm & "' order by id desc"
                     End Select
                     mydsinfo.Clear()
                     mydsinfo = lstool.DataSet_Create(sqlstr, "0")

@@ -89,18 +89,18 @@ Partial Public Class sp_in
     End Sub
 
     Private Sub TextBox7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox7.DoubleClick
-        Dim wd As String
+        Dim dm As String
         Dim dpsql As String
-        wd = Trim(TextBox7.Text)
+        dm = Trim(TextBox7.Text)
         dpsql = ""
 
-        If wd = "" Then
+        If dm = "" Then
             ' An empty search uses a condition that matches nothing. The grid still gets its
             ' columns, and cp_show adds the not-found row.
             dpsql = "select " & spdf & " from cp where 1=2 "
         Else
-            wd = Replace(wd, "'", "''")
-            dpsql = "select" & spdf & "  from cp where (dm like '%" & wd & "%'  or mc like '%" & wd & "%' or xh like '%" & wd & "%') and sx1=0 order by dm "
+            dm = Replace(dm, "'", "''")
+            dpsql = "select" & spdf & "  from cp where (dm like '%" & dm & "%'  or mc like '%" & dm & "%' or xh like '%" & dm & "%') and sx1=0 order by dm "
         End If
         cp_show(dpsql)
     End Sub
@@ -110,11 +110,11 @@ Partial Public Class sp_in
     End Sub
 
     Private Sub TextBox7_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextBox7.Validating
-        Dim wd, dpsql, ck, dm As String
-        wd = Trim(TextBox7.Text & "")
-        ck = ComboBox0.SelectedValue
-        dm = ComboBox1.SelectedValue
-        seekcp(ck, dm, wd)
+        Dim dm, dpsql, wd, ck As String
+        dm = Trim(TextBox7.Text & "")
+        wd = ComboBox0.SelectedValue
+        ck = ComboBox1.SelectedValue
+        seekcp(wd, ck, dm)
         ' Amount is quantity times price rounded to 2 places, for example 3 × 12.50 = 37.50.
         TextBox10.Text = Math.Round(TextBox8.Text * TextBox9.Text, 2)
         If Labelcp.Text <> "" Then
@@ -133,10 +133,10 @@ Partial Public Class sp_in
         Else
             ' An unknown code falls back to a partial match on code, name or model and opens the
             ' picker.
-            If wd <> "" Then
+            If dm <> "" Then
                 Labelcp.Text = ""
-                wd = Replace(wd, "'", "''")
-                dpsql = "select " & spdf & " from cp where (dm like '%" & wd & "%'  or mc like '%" & wd & "%' or xh like '%" & wd & "%') and sx1=0 order by dm "
+                dm = Replace(dm, "'", "''")
+                dpsql = "select " & spdf & " from cp where (dm like '%" & dm & "%'  or mc like '%" & dm & "%' or xh like '%" & dm & "%') and sx1=0 order by dm "
                 cp_show(dpsql)
             End If
         End If
@@ -197,33 +197,31 @@ Partial Public Class sp_in
 
     Private Sub TreeView1_NodeMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
 
-        Dim dpsql, wd As String
+        Dim dpsql, fl As String
 
         dpsql = ""
 
         ' A leaf node filters on its own Tag. A branch filters on the values gathered from its
         ' child nodes.
         If e.Node.GetNodeCount(True) = 0 Then
-            wd = e.Node.Tag
-            dpsql = "select " & spdf & "  from cp where fl=" & wd & " and sx1=0 order by dm "
+            fl = e.Node.Tag
+            dpsql = "select " & spdf & "  from cp where fl=" & fl & " and sx1=0 order by dm "
         Else
 
-            wd = easyjxcfun.lstool.TreeView_GetValues(e.Node.Nodes, True)
+            fl = easyjxcfun.lstool.TreeView_GetValues(e.Node.Nodes, True)
 
-            dpsql = "select " & spdf & " from cp where fl In(" & wd & ") and sx1=0 order by dm "
+            dpsql = "select " & spdf & " from cp where fl In(" & fl & ") and sx1=0 order by dm "
 
         End If
         cp_show(dpsql)
     End Sub
 
     Private Sub LsDataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles LsDataGridView1.CellDoubleClick
-        Dim str As String
-        Dim mymax As Integer
+        Dim currentrow As Integer
         ' The pick uses the current row, whichever cell was clicked.
-        mymax = LsDataGridView1.CurrentRow.Index
-        LsDataGridView1.CurrentCell = LsDataGridView1.Item("商品编码", mymax)
-        str = Trim(LsDataGridView1.Item("商品编码", mymax).Value & "")
-        TextBox7.Text = str
+        currentrow = LsDataGridView1.CurrentRow.Index
+        LsDataGridView1.CurrentCell = LsDataGridView1.Item("商品编码", currentrow)
+        TextBox7.Text = Trim(LsDataGridView1.Item("商品编码", currentrow).Value & "")
         Panelcp.Visible = False
         TextBox7.Focus()
     End Sub
@@ -233,12 +231,10 @@ Partial Public Class sp_in
 
         ' Tab (character 9) picks the row the same way a double-click does.
         If Asc(e.KeyChar) = 9 Then
-            Dim str As String
-            Dim mymax As Integer
-            mymax = LsDataGridView1.CurrentRow.Index
-            LsDataGridView1.CurrentCell = LsDataGridView1.Item("商品编码", mymax)
-            str = Trim(LsDataGridView1.Item("商品编码", mymax).Value & "")
-            TextBox7.Text = str
+            Dim currentrow As Integer
+            currentrow = LsDataGridView1.CurrentRow.Index
+            LsDataGridView1.CurrentCell = LsDataGridView1.Item("商品编码", currentrow)
+            TextBox7.Text = Trim(LsDataGridView1.Item("商品编码", currentrow).Value & "")
             Panelcp.Visible = False
             TextBox7.Focus()
         End If
@@ -255,10 +251,10 @@ Partial Public Class sp_in
     End Sub
 
     Private Sub TextBox8_Validating(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox8.Validating
-        Dim myz, wd As String
+        Dim myz, dm As String
         myz = TextBox8.Text
-        wd = Trim(TextBox7.Text & "")
-        If wd <> "" Then
+        dm = Trim(TextBox7.Text & "")
+        If dm <> "" Then
             If IsNumeric(myz) = True Then
                 TextBox10.Text = Math.Round(TextBox8.Text * TextBox9.Text, 2)
                 ' Quantity above stock is only a warning. Answering No keeps the quantity.
@@ -325,11 +321,9 @@ Partial Public Class sp_in
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim myid As String
         If Button3.Enabled = False Then Exit Sub
         If MsgBox("确信要删除本张单据的所有记录吗?", MsgBoxStyle.YesNo, "警告") = MsgBoxResult.Yes Then
-            myid = TextBox1.Text
-            Call deldj(myid)
+            Call deldj(TextBox1.Text)
             Call mkempty()
         End If
     End Sub
@@ -445,7 +439,7 @@ Partial Public Class sp_in
         Dim sljcmx As String
         Dim sl As Decimal
         Dim jsl, zgl As Integer
-        Dim myck, mydate1, sql2 As String
+        Dim myck, sql2 As String
         Dim mydate2 As Date
         Dim mynow As Date, dj, jg As Decimal, cp As String
 
@@ -453,7 +447,6 @@ Partial Public Class sp_in
         Dim my2() As String
         Dim myjh(,) As String
         myck = ComboBox1.SelectedValue
-        mydate1 = DateTimePicker1.Value.Date
         zgl = NumericUpDown1.Value
         jsl = NumericUpDown2.Value
         mynow = Now.Date

@@ -42,9 +42,7 @@ Partial Public Class sp_in
                 cbjs_rk(CInt(show1(i, 0)), show1(i, 1), CDec(show1(i, 2)), CDec(show1(i, 3)), CDec(show1(i, 4)))
             Next
         End If
-        Dim sTempSQL As String
-        sTempSQL = "delete from  jxc" & _yyyy & " where  bh='" & bh & "'"
-        lstool.SQL_Update(sTempSQL, "0")
+        lstool.SQL_Update("delete from  jxc" & _yyyy & " where  bh='" & bh & "'", "0")
 
     End Sub
     Public Sub djsaveone()
@@ -121,9 +119,7 @@ Partial Public Class sp_in
             '说明是新增的记录
             Dim bh1 As String
             bh1 = lstool.CHR_BH2X(ck, 3, "0", "L")
-            Dim mydr As String
-            mydr = lstool.SQL_Select_One_Values("select top 1 bh  from jxc" & _yyyy & " where wd=" & wd & " and ck=" & ck & " and left(bh,10)='" & zl & bh1 & _yyyy & _mm & "' order by bh desc", "0", True)
-            bh = mydr
+            bh = lstool.SQL_Select_One_Values("select top 1 bh  from jxc" & _yyyy & " where wd=" & wd & " and ck=" & ck & " and left(bh,10)='" & zl & bh1 & _yyyy & _mm & "' order by bh desc", "0", True)
 
             If bh = "" Then
                 bh = zl & bh1 & _yyyy & _mm & "00000"
@@ -138,7 +134,6 @@ Partial Public Class sp_in
         myList = lstool.DataSet2ArrayList(myds)
         Dim bhsql As String
         bhsql = Replace(bh, "'", "''")
-        i = 0
         e = myList.GetUpperBound(0)
         For i = 0 To e
             Dim wlid As String
@@ -342,9 +337,7 @@ Partial Public Class sp_in
         Dim currentrow As Integer
         currentrow = Me.LsDataGridViewdw.CurrentRow.Index
         Me.LsDataGridViewdw.CurrentCell = Me.LsDataGridViewdw.Item("dm", currentrow)
-        Dim myid As String
-        myid = Trim(Me.LsDataGridViewdw.Item("dm", currentrow).Value & "")
-        Me.TextBox2.Text = myid
+        Me.TextBox2.Text = Trim(Me.LsDataGridViewdw.Item("dm", currentrow).Value & "")
         Me.Paneldw.Visible = False
         Me.TextBox2.Focus()
 
@@ -356,9 +349,7 @@ Partial Public Class sp_in
             currentrow = Me.LsDataGridViewdw.CurrentRow.Index
             Me.LsDataGridViewdw.CurrentCell = Me.LsDataGridViewdw.Item("dm", currentrow)
 
-            Dim myid As String
-            myid = Trim(Me.LsDataGridViewdw.Item("dm", currentrow).Value & "")
-            Me.TextBox2.Text = myid
+            Me.TextBox2.Text = Trim(Me.LsDataGridViewdw.Item("dm", currentrow).Value & "")
             Me.Paneldw.Visible = False
             Me.TextBox2.Focus()
         End If

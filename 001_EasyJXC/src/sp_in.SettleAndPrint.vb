@@ -20,12 +20,8 @@ Partial Public Class sp_in
     ''' panel. All other types are saved directly.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim ywy, ywlxr, rkck, rkbh, rq, khbh, jsr As String
-        ywlxr = ComboBox0.SelectedValue
-        rkck = ComboBox1.SelectedValue
+        Dim ywy, khbh, jsr As String
         khbh = TextBox2.Text
-        rkbh = TextBox3.Text
-        rq = DateTimePicker1.Value.Date
         ywy = ComboBox2.Text
         jsr = ComboBox3.Text
         If khbh = "" Then
@@ -69,11 +65,11 @@ Partial Public Class sp_in
                 TextBox20.Text = allrkj
                 TextBox19.Text = allrkj
                 TextBox21.Text = 0
-                Dim kh As String
-                kh = TextBox1.Text
-                If kh <> "" Then
+                Dim bh As String
+                bh = TextBox1.Text
+                If bh <> "" Then
                     Dim mymd() As String
-                    mymd = lstool.SQL_Select_One_Record("select zk,df from wlz" & _yyyy & " where bh='" & Replace(kh, "'", "''") & "'", "0")
+                    mymd = lstool.SQL_Select_One_Record("select zk,df from wlz" & _yyyy & " where bh='" & Replace(bh, "'", "''") & "'", "0")
                     TextBox21.Text = mymd(0)
                     TextBox19.Text = mymd(1)
                     If zl = "B" Or zl = "L" Then
@@ -194,11 +190,11 @@ Partial Public Class sp_in
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         Dim xinzhangdanbh As String
         xinzhangdanbh = SaveAll()
-        Dim rkbh As String
-        Dim ck As Integer
+        Dim dw As String
+        Dim wd As Integer
         Dim shdhje As Decimal
-        ck = ComboBox0.SelectedValue
-        rkbh = TextBox2.Text
+        wd = ComboBox0.SelectedValue
+        dw = TextBox2.Text
         shdhje = TextBox4.Text
         If TextBox1.Text <> "" Then
             ' Editing replaces this document's wlz rows, so the earlier ones are deleted before
@@ -208,8 +204,8 @@ Partial Public Class sp_in
         Dim sql As String
         ' A cash sale is stored as fully paid: hk, jf and df all hold the amount, and zk and yg
         ' are 0.
-        sql = "insert into wlz" & _yyyy & "(m,wd,bh,zffs,dw,fx,hk,zk,jf,df,yg,bz,lr) values(" & _mm & "," & ck & ",'" & _
-        Replace(xinzhangdanbh, "'", "''") & "','现金','" & Replace(rkbh, "'", "''") & "',0," & shdhje & ",0," & shdhje & "," & shdhje & ",0,' ','" & Replace(_users(1), "'", "''") & "')"
+        sql = "insert into wlz" & _yyyy & "(m,wd,bh,zffs,dw,fx,hk,zk,jf,df,yg,bz,lr) values(" & _mm & "," & wd & ",'" & _
+        Replace(xinzhangdanbh, "'", "''") & "','现金','" & Replace(dw, "'", "''") & "',0," & shdhje & ",0," & shdhje & "," & shdhje & ",0,' ','" & Replace(_users(1), "'", "''") & "')"
         lstool.SQL_Update(sql, "0")
         If _dq1 Then
             Dim yjdy(,) As String
@@ -283,12 +279,12 @@ Partial Public Class sp_in
     ''' Saves a document settled on account from Panel3, with discount and partial payment.
     ''' </summary>
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
-        Dim jjzh, khbh, rkbh, xinzhangdanbh As String
+        Dim dw, hk, bz, xinzhangdanbh As String
         Dim zk, zhdf, zddh As Decimal
-        Dim ck As Integer
-        ck = ComboBox0.SelectedValue
-        jjzh = TextBox2.Text
-        khbh = TextBox20.Text
+        Dim wd As Integer
+        wd = ComboBox0.SelectedValue
+        dw = TextBox2.Text
+        hk = TextBox20.Text
         If Not IsNumeric(TextBox21.Text) Then
             MsgBox("请正确输入折扣金额！")
             TextBox21.Focus()
@@ -302,15 +298,15 @@ Partial Public Class sp_in
         zk = TextBox21.Text
         zddh = TextBox22.Text
         zhdf = TextBox19.Text
-        Dim yg As String
-        yg = ComboBox4.Text
+        Dim zffs As String
+        zffs = ComboBox4.Text
         ' The trailing space means bz is never an empty string.
-        rkbh = Trim(TextBox18.Text & " ") & " "
+        bz = Trim(TextBox18.Text & " ") & " "
 
         ' B and L amounts were negated for display in Button4_Click, so they are negated again
         ' here to keep their original sign in wlz and dw.
         If zl = "B" Or zl = "L" Then
-            khbh = -khbh
+            hk = -hk
             zk = -zk
             zddh = -zddh
             zhdf = -zhdf
@@ -335,14 +331,14 @@ Partial Public Class sp_in
         If zl = "A" Or zl = "B" Then pdsh = "1"
         ' The stored yg is net minus paid, the same value passed to wlzadd below. fx is 1 only for
         ' A and B.
-        sql = "insert into wlz" & _yyyy & "(m,wd,bh,zffs,dw,fx,hk,zk,jf,df,yg,bz,lr,rq) values(" & _mm & "," & ck & ",'" & _
-        Replace(xinzhangdanbh, "'", "''") & "','" & Replace(yg, "'", "''") & "','" & Replace(jjzh, "'", "''") & "'," & pdsh & "," & khbh & "," & zk & "," & _
-        zddh & "," & zhdf & "," & zddh - zhdf & ",'" & Replace(rkbh, "'", "''") & "','" & Replace(_users(1), "'", "''") & "','" & Now & "')"
+        sql = "insert into wlz" & _yyyy & "(m,wd,bh,zffs,dw,fx,hk,zk,jf,df,yg,bz,lr,rq) values(" & _mm & "," & wd & ",'" & _
+        Replace(xinzhangdanbh, "'", "''") & "','" & Replace(zffs, "'", "''") & "','" & Replace(dw, "'", "''") & "'," & pdsh & "," & hk & "," & zk & "," & _
+        zddh & "," & zhdf & "," & zddh - zhdf & ",'" & Replace(bz, "'", "''") & "','" & Replace(_users(1), "'", "''") & "','" & Now & "')"
         lstool.SQL_Update(sql, "0")
         ' Only the unpaid part reaches the account. For example, amount 100, discount 5, net 95,
         ' paid 90 gives 5 added to dw.yg. A fully paid document leaves dw alone.
         If zddh <> zhdf Then
-            wlzadd(ck, jjzh, zddh - zhdf)
+            wlzadd(wd, dw, zddh - zhdf)
         End If
         Panel3.Visible = False
         mkempty()
@@ -420,8 +416,7 @@ Partial Public Class sp_in
     End Sub
 
     Private Sub TextBox21_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox21.LostFocus
-        Dim mysl As String : mysl = TextBox21.Text
-        If Not IsNumeric(mysl) Then
+        If Not IsNumeric(TextBox21.Text) Then
             MsgBox("折扣应该为数字！")
             TextBox21.Focus()
             Exit Sub

@@ -460,9 +460,9 @@ Partial Public Class sp_in
     Private Sub AskForExit(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If issave = False Then
 
-            ' Style 4 shows Yes and No buttons. Saving runs inside FormClosing and e.Cancel is
-            ' never set, so the form closes whichever button is chosen.
-            If MsgBox("本张单据尚未保存，你需要保存吗?", 4, "警告") = MsgBoxResult.Yes Then
+            ' Saving runs inside FormClosing and e.Cancel is never set, so the form closes
+            ' whichever button is chosen.
+            If MsgBox("本张单据尚未保存，你需要保存吗?", MsgBoxStyle.YesNo, "警告") = MsgBoxResult.Yes Then
                 Call Button4_Click(sender, e)
             End If
 
@@ -487,7 +487,6 @@ Partial Public Class sp_in
             tsql = "select mc,dm from wd where zl=0  and sx=0 order by dm"
         End If
         lstool.ComboBox_Bind_Data(Me.ComboBox0, tsql, False, "0")
-        wd = Me.ComboBox0.SelectedValue
 
         lstool.ComboBox_Bind_Data(Me.ComboBox1, "select mc,dm from wd  where zl=1 and sx=0 order by dm", False, "0")
         lstool.ComboBox_Bind_Data(Me.ComboBox4, "select mc from dm where zl=4", False, "0")
