@@ -158,8 +158,6 @@ Public Class EasyJXC
         ' network is up and the check below succeeds.
         Dim web1 As String = "file:///c:/temp/easy.html"
 
-        Dim curfile As String = System.Windows.Forms.Application.StartupPath
-
         If My.Computer.Network.IsAvailable() Then
             Try
                 Dim works As Boolean

@@ -174,12 +174,11 @@ Module easyjxcfun
         h = lstool.SQL_Select_One_Values("select h from dj_pnt where dm='" & Replace(dm, "'", "''") & "'", "0", True)
         ' h0 for pntpz1: data rows run from 5 to h+4, the subtotal is at h+5 and the footer at
         ' h+6.
-        Dim h1 As String = CStr(h + 6)
+        Dim h0 As Integer = h + 6
 
         Dim rows As Integer = lstool.SQL_Select_One_Values("select count(id) from jxc" & sjk & " where  bh='" & pzhSql & "'", "0", True)
         Dim sql As String = ""
         Dim sql1 As String
-        Dim i As Integer = 1
         Dim l1 As Integer
         ' Page count is rounded up. Example: 25 rows with h=10 gives 3 pages. With 0 rows no page
         ' is printed. h must be positive, since it is divided by here.
@@ -188,9 +187,9 @@ Module easyjxcfun
 
         ' Field order is used by index: 0 store, 1 warehouse, 2 unit code, 3 date, 4 to 6 signers,
         ' 8 source number.
-        Dim wd As String() = lstool.SQL_Select_One_Record("select top 1 wd,ck,dw,rq,ry1,ry2,ry3,sx,ydj from jxc" & sjk & " where   bh='" & pzhSql & "'", "0")
-        Dim rq As String() = lstool.SQL_Select_One_Record("select dm,dwmc,dz,dh from dw where   dm='" & wd(2) & "'", "0")
-        Dim dz As String() = lstool.SQL_Select_One_Record("select mc,dz,dh from wd where zl=0 and  dm=" & wd(0) & "", "0")
+        Dim jxc As String() = lstool.SQL_Select_One_Record("select top 1 wd,ck,dw,rq,ry1,ry2,ry3,sx,ydj from jxc" & sjk & " where   bh='" & pzhSql & "'", "0")
+        Dim dw As String() = lstool.SQL_Select_One_Record("select dm,dwmc,dz,dh from dw where   dm='" & jxc(2) & "'", "0")
+        Dim md As String() = lstool.SQL_Select_One_Record("select mc,dz,dh from wd where zl=0 and  dm=" & jxc(0) & "", "0")
         ' sla and jga are the first quantity and amount set, slb and jgb the second.
         Dim z As String() = lstool.SQL_Select_One_Record("select sum(sl0) as sla,sum(jg0) as jga,sum(sl1) as slb,sum(jg1) as jgb from jxc" & sjk & " where bh='" & pzhSql & "' group by bh", "0")        '总数量 ,合计金额 
         ' Label and value pairs that pntpz1 writes to fixed template cells. Row 9 holds totals,
@@ -199,15 +198,15 @@ Module easyjxcfun
 
         pj(0, 1) = _dw(1)                           '单位名称
         pj(2, 0) = "门店"
-        pj(2, 1) = dz(0)                            ' 门店名称
+        pj(2, 1) = md(0)                            ' 门店名称
 
         pj(3, 0) = "仓库"
-        pj(3, 1) = lstool.SQL_Select_One_Values("select mc from wd where zl=1 and dm=" & wd(1), "0", True)           ' 仓库编号
+        pj(3, 1) = lstool.SQL_Select_One_Values("select mc from wd where zl=1 and dm=" & jxc(1), "0", True)           ' 仓库编号
         pj(4, 0) = "编号"
         pj(4, 1) = pzh                              ' 凭证编号(单据编号)
-        pj(5, 1) = rq(1)                            '对方单位名称
-        pj(6, 1) = wd(8)                            '源单号
-        pj(7, 1) = wd(3)                            '业务日期=制单时日期，可更改
+        pj(5, 1) = dw(1)                            '对方单位名称
+        pj(6, 1) = jxc(8)                            '源单号
+        pj(7, 1) = jxc(3)                            '业务日期=制单时日期，可更改
         pj(9, 0) = z(0)
         pj(9, 1) = z(1)
         ' K, L, M and Y use the second quantity and amount set, matching wdck=1 below.
@@ -216,9 +215,9 @@ Module easyjxcfun
             pj(9, 1) = z(3)                         ' 1代表数量1(标准数量) ，2代表数量2，3代表数量3
         End If
         If _usersf = 5 AndAlso InStr("CDEFHI", dm) = 0 Then pj(9, 1) = "0"       ' 盘存的金额隐藏
-        pj(10, 0) = "联系：" & dz(1) & "  " & dz(2)
+        pj(10, 0) = "联系：" & md(1) & "  " & md(2)
 
-        pj(10, 1) = rq(2) & "  " & rq(3)
+        pj(10, 1) = dw(2) & "  " & dw(3)
         pj(11, 0) = ""                              ' 备注
         Dim jDesc As String = ""                    ' 结算描述
         ' If dm is empty, InStr returns 1, so every test of this kind passes.
@@ -252,41 +251,41 @@ Module easyjxcfun
                 pj(5, 0) = "供货商"
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "采购日期"
-                pj(8, 1) = "采购：" & wd(4) & "   收货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "采购：" & jxc(4) & "   收货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "B"
                 pj(1, 1) = "采购退库单"
                 pj(5, 0) = "供货商"
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "退货日期"
-                pj(8, 1) = "经办：" & wd(4) & "   发货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "经办：" & jxc(4) & "   发货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "C"
                 pj(1, 1) = "调拔出库单"
                 pj(5, 0) = " "
                 pj(5, 1) = " "
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "出库日期"
-                pj(8, 1) = "经办：" & wd(4) & "   发货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "经办：" & jxc(4) & "   发货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "D"
                 pj(1, 1) = "调拔入库单"
                 pj(5, 0) = " "
                 pj(5, 1) = " "
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "入库日期"
-                pj(8, 1) = "经办：" & wd(4) & "   收货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "经办：" & jxc(4) & "   收货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "E"
                 pj(1, 1) = "盘存调库单"
                 pj(5, 0) = " "
                 pj(5, 1) = " "
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "盘存日期"
-                pj(8, 1) = "经办：" & wd(4) & "   库管：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "经办：" & jxc(4) & "   库管：" & jxc(5) & "   记帐：" & jxc(6)
             Case "F"
                 pj(1, 1) = "拆分重组单"
                 pj(5, 0) = " "
                 pj(5, 1) = " "
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "处理日期"
-                pj(8, 1) = "经办：" & wd(4) & "   库管：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "经办：" & jxc(4) & "   库管：" & jxc(5) & "   记帐：" & jxc(6)
             Case "G"
                 pj(1, 1) = "商品期初结存表"
                 pj(5, 0) = " "
@@ -294,55 +293,55 @@ Module easyjxcfun
                 pj(6, 0) = ""
                 pj(6, 1) = ""
                 pj(7, 0) = "记帐日期"
-                pj(8, 1) = "记帐：" & wd(6)              ' 日期不变
+                pj(8, 1) = "记帐：" & jxc(6)              ' 日期不变
             Case "H"
                 pj(1, 1) = "商品借入单"
                 pj(5, 0) = "对方单位"
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "借入日期"
-                pj(8, 1) = "采购：" & wd(4) & "   收货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "采购：" & jxc(4) & "   收货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "I"
                 pj(1, 1) = "商品借出单"
                 pj(5, 0) = "对方单位"
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "借入日期"
-                pj(8, 1) = "经办：" & wd(4) & "   发货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "经办：" & jxc(4) & "   发货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "K"                '销售业务
                 wdck = "1"
                 pj(1, 1) = "销售出库单"
                 pj(5, 0) = "客户"
                 pj(6, 0) = "地址"
                 pj(7, 0) = "销售日期"
-                pj(8, 1) = "业务：" & wd(4) & "   发货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "业务：" & jxc(4) & "   发货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "L"                '销售退货
                 wdck = "1"
                 pj(1, 1) = "销售退货单"
                 pj(5, 0) = "客户"
                 pj(6, 0) = "地址"
                 pj(7, 0) = "退货日期"
-                pj(8, 1) = "业务：" & wd(4) & "   收货：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "业务：" & jxc(4) & "   收货：" & jxc(5) & "   记帐：" & jxc(6)
             Case "X"
                 pj(1, 1) = "采购计划单"
                 pj(5, 0) = " "
                 pj(5, 1) = " "
                 pj(6, 0) = "源单号"
                 pj(7, 0) = "制单日期"
-                pj(8, 1) = "制单：" & wd(4) & "   主管：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "制单：" & jxc(4) & "   主管：" & jxc(5) & "   记帐：" & jxc(6)
             Case "Y"
                 wdck = "1"
                 pj(1, 1) = "商品报价单"
                 pj(5, 0) = "客户"
                 pj(6, 0) = "地址"
                 pj(7, 0) = "报价日期"
-                pj(8, 1) = "业务：" & wd(4) & "   主管：" & wd(5) & "   记帐：" & wd(6)
+                pj(8, 1) = "业务：" & jxc(4) & "   主管：" & jxc(5) & "   记帐：" & jxc(6)
             Case "M"                '销售业务 
                 wdck = "1"
                 pj(1, 1) = "POS销售单"
                 pj(5, 0) = "客户"
                 pj(6, 0) = "地址"
                 pj(7, 0) = "销售日期"
-                pj(7, 1) = wd(3)                            '业务日期=制单时日期，可更改
-                pj(8, 1) = "业务：" & wd(4) & "   收银：" & wd(5) & "   记帐：" & wd(6)
+                pj(7, 1) = jxc(3)                            '业务日期=制单时日期，可更改
+                pj(8, 1) = "业务：" & jxc(4) & "   收银：" & jxc(5) & "   记帐：" & jxc(6)
         End Select
 
         ' 生成SQL---按页生成
@@ -376,7 +375,7 @@ Module easyjxcfun
                         sql = sql1 & vbCr & "SELECT TOP " & h & " * FROM #tmp1 where id not in(select top " & h * (j - 1) & " id from #tmp1)"
                     End If
             End Select
-            Call pntpz1(pzh, j, CStr(l1), sql, CInt(h1), rows, pj)                      '单个打印 
+            Call pntpz1(pzh, j, CStr(l1), sql, h0, rows, pj)                      '单个打印 
         Next
     End Sub
 

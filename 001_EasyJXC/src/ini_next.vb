@@ -15,15 +15,13 @@ Public Class ini_next
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If easyjxcfun._mm <> "12" Then
             Dim nextmm As String = easyjxcfun.lstool.CHR_BH2X(CStr(CDbl(easyjxcfun._mm) + 1), 2, "0", "L")
-            Dim update_stmp As String = "update valdalor set mm='" & nextmm & "'"
-            easyjxcfun.lstool.SQL_Update(update_stmp, "0")
+            easyjxcfun.lstool.SQL_Update("update valdalor set mm='" & nextmm & "'", "0")
             MsgBox("结转成功。请退出系统后重新进入！")
             Exit Sub
         End If
 
         Dim nextyyyy As String = CStr(CDbl(easyjxcfun._yyyy) + 1)
-        Dim stmp As String = "update valdalor set yyyy='" & nextyyyy & "' ,mm='01'"
-        easyjxcfun.lstool.SQL_Update(stmp, "0")
+        easyjxcfun.lstool.SQL_Update("update valdalor set yyyy='" & nextyyyy & "' ,mm='01'", "0")
         Dim isnext As String = ""
         Select Case easyjxcfun._net
             Case 3
