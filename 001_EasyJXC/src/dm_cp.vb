@@ -533,8 +533,7 @@ Public Class dm_cp
     Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         If MsgBox("确信要删除本商品吗?", MsgBoxStyle.YesNo, "警告") = MsgBoxResult.Yes Then
             ' Deletes by myid, the product currently loaded in the panel.
-            Dim nrxml As String = "delete from cp where id=" & myid
-            easyjxcfun.lstool.SQL_Update(nrxml, "0")
+            easyjxcfun.lstool.SQL_Update("delete from cp where id=" & myid, "0")
 
             Panel1.Visible = False
 

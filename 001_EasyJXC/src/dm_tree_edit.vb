@@ -69,11 +69,11 @@ Public Class dm_tree_edit
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim myname As String
         Dim mysuper As String
-        Dim mysort As String
+        Dim mysx As String
         Dim mysql As String
         Dim myresult() As String
         ' The disabled box goes to column sx as "1" when checked, "0" when not.
-        myname = lstool.CHR_XMLCHAR(TextBox1.Text) : mysuper = Trim(TextBox4.Text & "") : mysort = IIf(CheckBox1.Checked, "1", "0")
+        myname = lstool.CHR_XMLCHAR(TextBox1.Text) : mysuper = Trim(TextBox4.Text & "") : mysx = IIf(CheckBox1.Checked, "1", "0")
         If myname = "" Then
             MsgBox("名称不能为空!") : TextBox1.Focus() : Exit Sub
         End If
@@ -100,10 +100,10 @@ Public Class dm_tree_edit
         ' A myid of 0 means a new entry, so insert; any other id updates that row.
         If myid = 0 Then
             ' Single quotes are doubled for the SQL literal, so a'b is stored through 'a''b'.
-            myresult = {"insert into dm_tree(zl,fatherid,mc,sx) values(", CStr(zl), ",", mysuper, ",'", Replace(myname, "'", "''"), "',", mysort, ")"}
+            myresult = {"insert into dm_tree(zl,fatherid,mc,sx) values(", CStr(zl), ",", mysuper, ",'", Replace(myname, "'", "''"), "',", mysx, ")"}
             mysql = String.Concat(myresult)
         Else
-            myresult = {"update dm_tree set mc='", Replace(myname, "'", "''"), "',fatherid=", mysuper, ",sx=", mysort, " where id=", myid}
+            myresult = {"update dm_tree set mc='", Replace(myname, "'", "''"), "',fatherid=", mysuper, ",sx=", mysx, " where id=", myid}
             mysql = String.Concat(myresult)
         End If
         lstool.SQL_Update(mysql, "0")
