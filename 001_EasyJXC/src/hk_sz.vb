@@ -233,7 +233,6 @@ Public Class hk_sz
 
     Private Sub hk_sz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sqlwd As String
-        Dim wd As Integer
         Me.Icon = _icon
         Paneldw.Location = New Point(122, 61)
         Paneldw.Size = New Size(541, 331)
@@ -250,7 +249,6 @@ Public Class hk_sz
         lstool.ComboBox_Bind_Data(ComboBox0, sqlwd, False, "0") '单据中这个门店可以选
         lstool.ComboBox_Bind_Data(ComboBox2, sqlwd, False, "0") '可以从中确定显示哪个门店信息（主要用于总部）
         lstool.ComboBox_Bind_Data(ComboBox4, "select mc from dm where zl=4", False, "0")
-        wd = ComboBox0.SelectedValue
         '显示地区下拉表'''''''''''''''''''''''''
         lstool.TreeView_CreatFromXMLFile(TreeViewdw, "dq.xml", True)
         If zl = "U" Then
@@ -302,8 +300,7 @@ Public Class hk_sz
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        Dim a As String = ComboBox2.SelectedValue.ToString
-        If IsNumeric(a) Then
+        If IsNumeric(ComboBox2.SelectedValue.ToString) Then
             dj_show(ComboBox2.SelectedValue)
         Else
             dj_show(_userwd)

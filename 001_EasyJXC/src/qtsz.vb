@@ -153,7 +153,7 @@ Public Class qtsz
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim mystr, tmdstr, mydate, zb, sfzl, bzsm As String
+        Dim tmdstr, mydate, zb, sfzl, bzsm As String
         Dim wdstr As Integer
         wdstr = ComboBox0.SelectedValue
         mydate = DateTimePicker1.Value.Date()

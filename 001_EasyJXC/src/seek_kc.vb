@@ -89,10 +89,7 @@ Public Class seek_kc
         myds = lstool.DataSet_Create(sqls, "0")
 
         If _usersf = 3 Or _usersf = 5 Or _usersf = 8 Then
-            Dim mds, mdj As Integer
-            mds = myds.Tables(0).Rows.Count - 1
-            mdj = 0
-            For i As Integer = 0 To mds
+            For i As Integer = 0 To myds.Tables(0).Rows.Count - 1
                 myds.Tables(0).Rows(i).Item("dj") = 0
                 myds.Tables(0).Rows(i).Item("jg") = 0
             Next

@@ -12,7 +12,6 @@ Public Class seek_wlz
         zl = myfs
     End Sub
     Public Sub showall()
-        Dim i As Integer
         Dim mysql As String
         Dim myrows As DataRow
         myds.Clear()
@@ -53,8 +52,6 @@ Public Class seek_wlz
             MsgBox("请首先双击左边选择你要查询的单位!")
             Exit Sub
         End If
-        mywhere = "1"
-        If zl = 1 Then mywhere = "0"
         mywhere = " dw='" & Replace(dw, "'", "''") & "' "
         If wdID = "" Then
         Else
@@ -112,14 +109,11 @@ Public Class seek_wlz
     Private Sub seek_wlz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = easyjxcfun._icon
         Dim i As Integer
-        Dim mysql As String
         ' Only years from _yyyy0 to _yyyy can be picked, so nf always names one of those years.
         For i = _yyyy0 To _yyyy
             ComboBox4.Items.Add(i)
         Next
         ComboBox4.Text = _yyyy
-        mysql = "select mc,dm from wd where zl=0 and dm=" & _userwd
-        If _syswd = True Then mysql = "select mc,dm from wd where zl=0 order by dm"
         If _syswd = True Then
             lstool.ComboBox_Bind_Data(ComboBox1, "select mc,dm from wd where zl=0 order by dm", True, "0")
         Else
@@ -188,7 +182,6 @@ Public Class seek_wlz
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim mysql As String
         Dim myds As New DataSet
-        Dim myds2 As New DataSet
         Dim nrows As DataRow
         Dim myzb As String()
         ' The list is queried again here to get address, phone and contact. The zero filter is
