@@ -136,7 +136,7 @@ Public Class syvevo_fp
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim url As String, p As String
+        Dim url As String
         If mxi >= 0 Then doi(0, di)
         If mxu >= 0 Then dou(0, du)
         If mxd >= 0 Then dod(0, dd)
@@ -146,7 +146,7 @@ Public Class syvevo_fp
         If mxph >= 0 Then doup(ph)
         ' jg, the number of successful tasks, is reported to the platform.
         url = "http://www.syvevo.example/services/user_set_upsl.php?uid=" & _hy(0) & "&sl=" & jg
-        p = Trim(lstool.GetHTMLPage(url) & "")
+        lstool.GetHTMLPage(url)
         ProgressBar1.Value = 100
 
         If jgerr <> "" Then
@@ -166,7 +166,6 @@ Public Class syvevo_fp
         Dim i As Integer
         Dim j As Integer = 0
 
-        i = 0
         Dim bh As String
         bh = ""
         For i = 0 To iid.GetUpperBound(0)
@@ -211,7 +210,7 @@ Public Class syvevo_fp
                     End If
                     ' The reply from the count service is ignored, and the local link is written
                     ' even if that call fails.
-                    p = Trim(lstool.GetHTMLPage(url) & "")
+                    lstool.GetHTMLPage(url)
                     lstool.SQL_Update(sql)
                 Else
                     bh = bh & pp(12) & "、"
@@ -232,7 +231,6 @@ Public Class syvevo_fp
         Dim url As String, p As String
         Dim i As Integer
         Dim j As Integer = 0
-        i = 0
         Dim bh As String
         bh = ""
         For i = 0 To iid.GetUpperBound(0)
@@ -280,7 +278,6 @@ Public Class syvevo_fp
         Dim url As String, p As String
         Dim i As Integer
         Dim j As Integer = 0
-        i = 0
 
         Dim xsql, xt As String
         Dim bh As String = ""
@@ -294,7 +291,6 @@ Public Class syvevo_fp
                     j = j + 1
                     ' This is the number of seconds since 1970-1-1, counted from local time.
                     xt = DateDiff(DateInterval.Second, CDate("1970-1-1"), Now)
-                    xsql = ""
                     If db = 0 Then
                         ' The row is looked up by its platform id. Resetting the link to 0 makes
                         ' the item count as not yet published.
@@ -304,7 +300,7 @@ Public Class syvevo_fp
                         xsql = "update cp set syvevo_cpid=0 , updatetime1=" & xt & " where syvevo_cpid=" & iid(i, 0)
                         url = "http://www.syvevo.example/services/cpfb_set_count.php?cz=3&myid=" & iid(i, 0) & "&model=product"
                     End If
-                    p = Trim(lstool.GetHTMLPage(url) & "")
+                    lstool.GetHTMLPage(url)
                     lstool.SQL_Update(xsql, "0")
                 Else
                     bh = bh & iid(i, 0) & "、"
@@ -323,7 +319,6 @@ Public Class syvevo_fp
 
         Dim i As Integer
         Dim j As Integer = 0
-        i = 0
         For i = 0 To iid.GetUpperBound(0)
             ProgressBar1.Value = Math.Min(ProgressBar1.Maximum, ProgressBar1.Value + onerw)
             Dim xmm As String

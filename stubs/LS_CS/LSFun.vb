@@ -45,9 +45,9 @@ Partial Public Class LSFun
 
     '—— XML and DataSet conversions ——
     ' Rows and columns of an XML table file, every cell decrypted when IsEncrypted.
-    Public Function Xml2Array(ByVal XmlFileNane As String, Optional ByVal IsEncrypted As Boolean = False, Optional ByVal key As String = "CHANGEME") As System.Array
+    Public Function Xml2Array(ByVal XmlFileName As String, Optional ByVal IsEncrypted As Boolean = False, Optional ByVal key As String = "CHANGEME") As System.Array
         Dim tempds As New DataSet
-        tempds.ReadXml(XmlFileNane)
+        tempds.ReadXml(XmlFileName)
         Dim myStrings(,) As String = DataSet2ArrayList(tempds)
         For i = 0 To myStrings.GetUpperBound(0)
             For j = 0 To myStrings.GetUpperBound(1)
