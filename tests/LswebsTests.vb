@@ -22,6 +22,10 @@ Public Class LswebsTests
         Xunit.Assert.Equal("c", ws.DataSet_Get("select name from t_rows where id>" & id, "0", psd).Tables(0).Rows(0)(0))
         Xunit.Assert.Equal(New Byte() {1, 2, 3}, ws.SQL_Select_Byte("select data from t_rows where id=" & id, "0", psd))
         Xunit.Assert.False(ws.SQL_Update("update no_such_table set x=1", "0", psd))
+        ' The service made the database file first: the program's connection to it still finds its tables.
+        TestEnv.Fresh(WebStub.Dir)
+        Xunit.Assert.Equal("admin", lstool.SQL_Select_One_Values("select un from users where un='admin'", "0"))
+        Xunit.Assert.Equal("b", lstool.SQL_Select_One_Values("select name from t_rows where id=" & id, "0"))
     End Sub
 
     <Xunit.Fact>

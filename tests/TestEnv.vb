@@ -7,9 +7,9 @@
 Public Module TestEnv
     Public ReadOnly BinDir As String = Path.GetDirectoryName(New Uri(GetType(TestEnv).Assembly.CodeBase).LocalPath)
 
-    ' A new working directory with the program's files; it becomes the current directory.
-    Public Function Fresh() As String
-        Dim d As String = Path.Combine(Path.GetTempPath(), "easyjxc-" & Guid.NewGuid().ToString("N"))
+    ' A new working directory (or d) with the program's files; it becomes the current directory.
+    Public Function Fresh(Optional ByVal d As String = Nothing) As String
+        If d Is Nothing Then d = Path.Combine(Path.GetTempPath(), "easyjxc-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(d, "db"))
         Directory.CreateDirectory(Path.Combine(d, "c:", "temp"))
         For Each f As String In {"valdalorrun.xml", "valdalorcfgs.xml", "dj.pnt", Path.Combine("db", "schema.sql")}

@@ -1,10 +1,10 @@
 ' Starts the web stand-in (web.exe of stubs/web, beside the tests) once for the tests that need
 ' it, on the port that http_proxy names (http://127.0.0.1:18080 when unset), with a site folder
-' and a SQLite file of its own under the temp folder.
+' and a SQLite file of its own under the temp folder, where a program folder keeps its database.
 Friend Module WebStub
     Friend ReadOnly Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
     Friend ReadOnly Site As String = IO.Path.Combine(Dir, "site")
-    Friend ReadOnly Db As String = IO.Path.Combine(Dir, "lswebs.db")
+    Friend ReadOnly Db As String = IO.Path.Combine(Dir, "db", "easyjxc.db")
     Private srv As Process
 
     Friend Sub Start()
@@ -14,6 +14,7 @@ Friend Module WebStub
             Dim port As Integer = New Uri(Environment.GetEnvironmentVariable("http_proxy")).Port
             Dim exe As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "web.exe")
             IO.Directory.CreateDirectory(Site)
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(Db))
             srv = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" ""{3}""", exe, port, Site, Db)) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Dir})
             srv.BeginOutputReadLine()
             AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() srv.Kill()

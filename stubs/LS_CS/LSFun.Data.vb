@@ -3,9 +3,10 @@
 '
 ' Connection: every SQL member takes a connection id conn ("0"). The row of valdalorcfgs.xml (in
 ' the working directory, every cell encrypted with the key &%!@?,:*) whose first column holds that
-' id names the SQLite file in its third column. When the file is missing it is created: schema.sql
-' found beside it (or in the working directory) is run, then jxc, wlz and szz are copied to the
-' tables of the year held in valdalor (jxc<yyyy>, wlz<yyyy>, szz<yyyy>).
+' id names the SQLite file in its third column. When it holds no table valdalor (it is missing, or
+' the data service of stubs/web made it first), schema.sql found beside it (or in the working
+' directory) is run, then jxc, wlz and szz are copied to the tables of the year held in valdalor
+' (jxc<yyyy>, wlz<yyyy>, szz<yyyy>), in one transaction: a failed run leaves the file as it was.
 '
 ' SQL: the Access-style SQL of the screens is turned into SQLite's before it runs (ToSqlite):
 ' TOP n → LIMIT n (in subqueries too), [select …]. AS x → (select …) AS x, #date# and quoted
@@ -150,15 +151,20 @@ Partial Public Class LSFun
             Next
             Registered = True
         End If
-        Dim isNew As Boolean = Not File.Exists(f)
         Dim c As New SqliteConnection("Data Source=" & f)
         c.Open()
+        Dim isNew As Boolean
+        Using m As New SqliteCommand("select count(*) from sqlite_master where name='valdalor'", c)
+            isNew = CLng(m.ExecuteScalar()) = 0
+        End Using
         If isNew Then
             Try
-                CreateDb(c, f)
+                Using t As SqliteTransaction = c.BeginTransaction()
+                    CreateDb(c, f)
+                    t.Commit()
+                End Using
             Catch
                 c.Dispose()
-                File.Delete(f)
                 Throw
             End Try
         End If
